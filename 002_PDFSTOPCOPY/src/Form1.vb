@@ -1,0 +1,167 @@
+Imports StopCopyDLL
+Imports iTextSharp.text
+Imports iTextSharp.text.pdf
+Imports System.DateTime
+Imports StopCopy
+
+Imports System.Drawing
+
+
+Imports iTextSharp.text.xml
+
+Imports StopCopyDLL.STP
+Imports System.Threading
+
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Public Class Form1
+    Inherits System.Windows.Forms.Form
+
+    'Requise par le Concepteur Windows Form
+    Private components As System.ComponentModel.IContainer
+
+    Friend WithEvents ListOfPageToProtect As Global.PDF_STOP_COPY.TcheckedListBox
+    Friend WithEvents CheckStopProcess As System.Windows.Forms.CheckBox
+    Friend WithEvents RunProtectedFile_ As Global.PDF_STOP_COPY.TCheckbox
+    Friend WithEvents Check_loadPage As Global.PDF_STOP_COPY.TCheckbox
+    Friend WithEvents BtnAddwatermark As Global.PDF_STOP_COPY.TButton
+    Friend WithEvents BtnRemoveWatermark As Global.PDF_STOP_COPY.TButton
+    Friend WithEvents PicWatermark As System.Windows.Forms.PictureBox
+    Friend WithEvents StExtractwithwatermark As Global.PDF_STOP_COPY.TCheckbox
+    Friend WithEvents SaveWaterMark As Global.PDF_STOP_COPY.TCheckbox
+    Friend WithEvents ListViewMenu As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem4 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem5 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents StarMergeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CustomPagesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Fast_merge As Global.PDF_STOP_COPY.TRadioButton
+    Friend WithEvents Full_Merge As Global.PDF_STOP_COPY.TRadioButton
+    Friend WithEvents LabelStatus_ As System.Windows.Forms.Label
+    Friend WithEvents ListPagesMenu As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents CheckALLToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents UncheckALLToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ProgressBarX1 As Global.PDF_STOP_COPY.ProgressBarX
+    Friend WithEvents ProgressBarX2 As Global.PDF_STOP_COPY.ProgressBarX
+    Friend WithEvents ColumnHeader2 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents RunMergedFile_ As Global.PDF_STOP_COPY.TCheckbox
+    Friend WithEvents ComBoImageType As Global.PDF_STOP_COPY.TComboBox22
+    Friend WithEvents BtnAddwatermarktomerge_ As Global.PDF_STOP_COPY.TButton
+    Friend WithEvents UpToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DownToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Btnremovewatermark_ As Global.PDF_STOP_COPY.TButton
+    Friend WithEvents TGroupBox3 As Global.PDF_STOP_COPY.TGroupBox
+    Friend WithEvents Minimizetosystray As Global.PDF_STOP_COPY.TCheckbox
+    Friend WithEvents CheckForUpdate As Global.PDF_STOP_COPY.TCheckbox
+    Friend WithEvents RegisterShellExt As Global.PDF_STOP_COPY.TCheckbox
+    Friend WithEvents SaveLog As Global.PDF_STOP_COPY.TCheckbox
+    Friend WithEvents TrayIcon As System.Windows.Forms.NotifyIcon
+    Friend WithEvents SaveImageAsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Saveusedpasswords As Global.PDF_STOP_COPY.TCheckbox
+    Friend WithEvents TButton5 As Global.PDF_STOP_COPY.TButton
+    Friend WithEvents AddWatermarkToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RemoveWatermarkToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CheckALLToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents UnckeckAllToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BtnStopprocess_ As Global.PDF_STOP_COPY.TButton
+    Friend WithEvents Usesoundalert As Global.PDF_STOP_COPY.TCheckbox
+    Friend WithEvents Use_black_white As Global.PDF_STOP_COPY.TCheckbox
+
+    Private DirToExtractPicture As String
+    Private DirToOutput_ProtectedPdf As String
+    Private DircToOutput_MergedPdf As String
+    Private OpenPdfDialog As New OpenFileDialog
+    Private Dir_To_Extract_Pages As String
+    Private Dir_To_Extract_ListProtected_Page As String
+    Private ProtectedPdf As String
+    Private Dir_To_Extract_Merged As String
+    ''' <summary>
+    ''' Shared, so one value serves every Form1 instance and outlives any single form. Setting it
+    ''' from one form changes it for all of them.
+    ''' </summary>
+    Public Shared watermarkDirectoty As String
+
+
+    ''' <summary>
+    ''' Dim at class level makes these fields Private, and each form gets its own instances.
+    ''' </summary>
+    Dim STP As New STP
+    Dim pdfSettings As New Pdf_Settings
+    Dim ProtectPDF As New Protect_PDF
+    Public PageCount As Integer
+    ''' <summary>
+    ''' Stays Nothing until a worker thread is assigned, so any code that reads it must allow for
+    ''' that.
+    ''' </summary>
+    Dim MyThread As Threading.Thread
+
+    ''' <summary>
+    ''' Watermarking starts off, and no image path is set until one is chosen.
+    ''' </summary>
+    Public Setwatermark As Boolean = False
+    Public watermarkImagePath As String = Nothing
+
+    Public RegistrationStatus As String
+
+    ''' <summary>
+    ''' Also Shared, so the same bitmap is seen by every Form1 instance and its lifetime is not tied
+    ''' to any one form.
+    ''' </summary>
+    Public Shared WaterMarkFor_merge As System.Drawing.Bitmap
+
+#Region "Variables for zooming"
+
+    Private Zoom_ As Boolean = False
+    ''' <summary>
+    ''' WithEvents lets handlers bind to this menu with Handles clauses. It is created with the
+    ''' form's fields, not by InitializeComponent.
+    ''' </summary>
+    Private WithEvents ContextMenu_ As New ContextMenuStrip
+    Dim _originalSize As New Size
+    ''' <summary>
+    ''' 1.0F means unscaled. _originalSize starts as an empty Size (0 by 0) until it is set.
+    ''' </summary>
+    Dim _scale As Single = 1.0F
+    Dim _scaleDelta As Single = 0.0005F
+    Dim Offset As Point
+    ''' <summary>
+    ''' The Filter string is description|pattern, so only .pdf files are listed. With Multiselect
+    ''' on, FileNames returns every chosen path, while FileName holds only the first.
+    ''' </summary>
+    Dim dlg As OpenFileDialog = New OpenFileDialog() With {.Filter = "PDF Files |*.pdf", .Multiselect = True}
+    Dim Ch As Integer = 0
+    Dim FolderDlg As New FolderBrowserDialog()
+    Dim OpgPdf As New OpenFileDialog()
+    Dim visibleWait As Boolean = False
+
+#End Region
+
+    ''' <summary>
+    ''' Field initializers such as the STP, Pdf_Settings and dialog instances run before this body.
+    ''' Every WithEvents control field is still Nothing until InitializeComponent returns, so any
+    ''' setup that touches a control must come after this call.
+    ''' </summary>
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+
+    'Form remplace la méthode Dispose pour nettoyer la liste des composants.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        ' The Finally makes the base Dispose run even if disposing the component container throws,
+        ' so the window handle and child controls are still released.
+        Try
+            ' components stays Nothing when the designer added no component that needs it. The
+            ' disposing flag is False when called from the finalizer, where other managed objects
+            ' may already be finalized, so the container is only touched on an explicit Dispose
+            ' call.
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+End Class
