@@ -110,6 +110,22 @@ Partial Public Class Form1
     ''' </summary>
     Public Shared WaterMarkFor_merge As System.Drawing.Bitmap
 
+    ''' <summary>
+    ''' Set by watermarkForm: the pages that get the watermark, whether it goes under the text,
+    ''' and its place (the index in that dialog's position list).
+    ''' </summary>
+    Public ListOfpageWatermark As New List(Of Integer)
+    Public WatermarkPosition As Boolean
+    Public XpointLocation As Integer
+    ''' <summary>
+    ''' Set by WaterMarkFormToMerge: whether the merge watermark fills the page, its place, whether
+    ''' it goes under the text, and whether a merge watermark is set at all.
+    ''' </summary>
+    Public DockImage As Boolean
+    Public XpointLocation_ As Integer
+    Public WatermarkPosition_ As Boolean
+    Public SetWatermarkTo_Megre As Boolean = False
+
 #Region "Variables for zooming"
 
     Private Zoom_ As Boolean = False

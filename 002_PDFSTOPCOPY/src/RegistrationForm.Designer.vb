@@ -37,7 +37,7 @@ Partial Class RegistrationForm
         'TxtCode
         '
         Me.TxtCode.Font = New System.Drawing.Font("Segoe UI", 9.0!)
-        Me.TxtCode.Items = PDF_STOP_COPY.TTextBox.UsingTextBox.[Default]
+        Me.TxtCode.Items = PDF_STOP_COPY.TTextBox.UsingTextBox.Default_
         Me.TxtCode.Location = New System.Drawing.Point(173, 118)
         Me.TxtCode.MaxLength = 32767
         Me.TxtCode.Multiline = True
@@ -70,7 +70,7 @@ Partial Class RegistrationForm
         'Txtkey
         '
         Me.Txtkey.Font = New System.Drawing.Font("Segoe UI", 9.0!)
-        Me.Txtkey.Items = PDF_STOP_COPY.TTextBox.UsingTextBox.[Default]
+        Me.Txtkey.Items = PDF_STOP_COPY.TTextBox.UsingTextBox.Default_
         Me.Txtkey.Location = New System.Drawing.Point(173, 83)
         Me.Txtkey.MaxLength = 32767
         Me.Txtkey.Multiline = False

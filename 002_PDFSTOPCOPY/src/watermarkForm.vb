@@ -281,6 +281,14 @@ Public Class watermarkForm
         v_ = ThScrollBar1.Value / 100
         DrawWtareMark(Convert.ToSingle(v_))
     End Sub
+    Private Sub LowWaterMakr_CheckedChanged()
+        v_ = ThScrollBar1.Value / 100
+        DrawWtareMark(Convert.ToSingle(v_))
+    End Sub
+    Private Sub Fillwatermark_CheckedChanged()
+        v_ = ThScrollBar1.Value / 100
+        DrawWtareMark(Convert.ToSingle(v_))
+    End Sub
     Private Sub CustomPicWidth_ValueChanged(sender As Object, e As EventArgs) Handles CustomPicWidth.ValueChanged
         With Form1
             .PicWatermark.Size = New Drawing.Size(Convert.ToInt32(CustomPicWidth.Value), Convert.ToInt32(CustomPicHeight.Value))
