@@ -40,6 +40,13 @@ Namespace StopCopyDLL
         End Function
 
         ''' <summary>
+        ''' Appends a run's passwords to the saved passwords file, under the output file's name.
+        ''' </summary>
+        Public Shared Sub SavePass(ByVal outputFile As String, ByVal ownerPassword As String, ByVal userPassword As String)
+            File.AppendAllText(PasswordsFile(), outputFile & vbCrLf & "Owner password : " & ownerPassword & vbCrLf & "User password : " & userPassword & vbCrLf & vbCrLf)
+        End Sub
+
+        ''' <summary>
         ''' The saved passwords text; empty when none were saved.
         ''' </summary>
         Public Function Getpass() As String

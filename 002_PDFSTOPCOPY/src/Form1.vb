@@ -162,6 +162,16 @@ Partial Public Class Form1
         InitializeComponent()
     End Sub
 
+    ''' <summary>
+    ''' Called when a protect or merge run ends (finished, stopped or failed): with "Save log file"
+    ''' on, a dated line goes into the log file beside the program.
+    ''' </summary>
+    Private Sub RunEnded(ByVal status As String)
+        If SaveLog.Checked Then
+            IO.File.AppendAllText(IO.Path.Combine(Application.StartupPath, "PDFSTOPCOPY.log"), Now.ToString("yyyy-MM-dd HH:mm:ss") & " " & status & vbCrLf)
+        End If
+    End Sub
+
     'Form remplace la méthode Dispose pour nettoyer la liste des composants.
     <System.Diagnostics.DebuggerNonUserCode()> _
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
