@@ -94,7 +94,11 @@ End Class
 Class THScrollBar
     Inherits Control
 
+    ''' <summary>
+    ''' The watermark dialogs give it a Transparent BackColor, which the control must allow.
+    ''' </summary>
     Public Sub New()
+        SetStyle(ControlStyles.SupportsTransparentBackColor, True)
     End Sub
 
     Private MiniVal_ As Integer
