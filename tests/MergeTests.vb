@@ -1,4 +1,6 @@
 Public Class MergeTests
+    Implements IDisposable
+
     Private ReadOnly form As Form1 = PDF_STOP_COPY.My.MyProject.Forms.Form1
     Private ReadOnly dir As String = Path.Combine(Path.GetTempPath(), "MergeTests_" & Guid.NewGuid().ToString("N"))
 
@@ -8,6 +10,10 @@ Public Class MergeTests
         Directory.CreateDirectory(dir)
         form.BtnClearList.PerformClick()
         form.Txt_Output_Directory_To_Merge.Text = Directory.CreateDirectory(Path.Combine(dir, "out")).FullName
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Directory.Delete(dir, True)
     End Sub
 
     ''' <summary>
@@ -109,7 +115,7 @@ Public Class MergeTests
     End Sub
 
     <Fact>
-    Public Sub Merge_joins_the_checked_rows_in_order_with_their_passwords_and_the_protection()
+    Public Sub Merge_joins_the_checked_rows_in_order_with_their_passwords_protection_and_compression()
         form.AddFileTo_merge(MakePdf("a.pdf", {100, 101}), Nothing)
         form.AddFileTo_merge(MakePdf("b.pdf", {200}, "secret"), "secret")
         form.AddFileTo_merge(MakePdf("c.pdf", {300}), Nothing)
@@ -123,6 +129,7 @@ Public Class MergeTests
         form.TxtOwnerPass_ToMerge.Text = "own"
         form.TxtUserPass_ToMerge.Text = "use"
         form.MergePrinting.Checked = True
+        form.MergeCompression.Checked = True
         Try
             Dim merged As String = Merge()
             Assert.StartsWith("Merge finished: 3 of 3", form.LabelStatus_.Text)
@@ -134,9 +141,11 @@ Public Class MergeTests
             Assert.Equal({300, 100, 101, 200}, PageWidths(reader))
             Assert.Equal(0, reader.Permissions And iTextSharp.text.pdf.PdfWriter.AllowPrinting)
             Assert.NotEqual(0, reader.Permissions And iTextSharp.text.pdf.PdfWriter.AllowCopy)
+            Assert.Contains("/ObjStm", File.ReadAllText(merged))
         Finally
             form.Checkbox_UsePass_ToMerge.Checked = False
             form.MergePrinting.Checked = False
+            form.MergeCompression.Checked = False
         End Try
     End Sub
 
