@@ -297,6 +297,7 @@ Partial Public Class Form1
     ''' worker thread, with the SETTINGS merge choices, this tab's passwords and the watermark.
     ''' </summary>
     Private Sub BtnStarMerge_Click(sender As Object, e As EventArgs) Handles BtnStarMerge.Click, StarMergeToolStripMenuItem.Click
+        If MyThread IsNot Nothing AndAlso MyThread.IsAlive Then Return
         Dim rows As List(Of ListViewItem) = ListOffileTo_merge.Items.Cast(Of ListViewItem).Where(Function(r) r.Checked).ToList()
         If rows.Count = 0 Then
             MsgBox("Please check the files to merge.", MsgBoxStyle.Exclamation, "Error")
