@@ -1,5 +1,3 @@
-Imports System.Drawing.Imaging
-
 Namespace StopCopyDLL
     ''' <summary>
     ''' Shared helpers of the program: the licence state shown in the title, file copies, the
@@ -22,13 +20,13 @@ Namespace StopCopyDLL
         ''' A copy of the image drawn at the given opacity, 0 (clear) to 1 (solid).
         ''' </summary>
         Public Shared Function ChangeOpacity(ByVal img As Image, ByVal opacity As Single) As Bitmap
-            Dim bmp As New Bitmap(img.Width, img.Height)
-            Using g As Graphics = Graphics.FromImage(bmp)
-                Dim matrix As New ColorMatrix With {.Matrix33 = opacity}
-                Dim attributes As New ImageAttributes()
-                attributes.SetColorMatrix(matrix, ColorMatrixFlag.Default, ColorAdjustType.Bitmap)
-                g.DrawImage(img, New Rectangle(0, 0, bmp.Width, bmp.Height), 0, 0, img.Width, img.Height, GraphicsUnit.Pixel, attributes)
-            End Using
+            Dim bmp As New Bitmap(img)
+            For x As Integer = 0 To bmp.Width - 1
+                For y As Integer = 0 To bmp.Height - 1
+                    Dim c As Color = bmp.GetPixel(x, y)
+                    bmp.SetPixel(x, y, Color.FromArgb(CInt(c.A * opacity), c))
+                Next
+            Next
             Return bmp
         End Function
 
