@@ -160,6 +160,7 @@ Partial Public Class Form1
     ''' </summary>
     Public Sub New()
         InitializeComponent()
+        SetupStopCopy()
     End Sub
 
     ''' <summary>
@@ -171,6 +172,345 @@ Partial Public Class Form1
             IO.File.AppendAllText(IO.Path.Combine(Application.StartupPath, "PDFSTOPCOPY.log"), Now.ToString("yyyy-MM-dd HH:mm:ss") & " " & status & vbCrLf)
         End If
     End Sub
+
+#Region "Stop Copy"
+
+    ''' <summary>
+    ''' Stop Copy tab setup: the zoom buttons' images, the preview scrolls when zoomed, and the
+    ''' work folders for the page images.
+    ''' </summary>
+    Private Sub SetupStopCopy()
+        TButton3.Image = My.Resources.BlueZoomIn
+        TButton2.Image = My.Resources.RedX
+        Panel1.AutoScroll = True
+        Pic_Page.SizeMode = PictureBoxSizeMode.StretchImage
+        Dir_To_Extract_Pages = IO.Path.Combine(IO.Path.GetTempPath(), "PDFSTOPCOPY", "Pages")
+        Dir_To_Extract_ListProtected_Page = IO.Path.Combine(IO.Path.GetTempPath(), "PDFSTOPCOPY", "Protect")
+    End Sub
+
+    Private Sub BtnSelectPdfToStop_Click(sender As Object, e As EventArgs) Handles BtnSelectPdfToStop.Click
+        OpgPdf.Filter = "PDF Files |*.pdf"
+        If OpgPdf.ShowDialog() = DialogResult.OK Then
+            TxtNeededPassword.Text = ""
+            LblNeededPass.Visible = False
+            TxtNeededPassword.Visible = False
+            LoadPdfToStop(OpgPdf.FileName)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Shows the PDF and lists its pages, all checked, item i being page i. A PDF that needs a
+    ''' password shows the password box: Enter there loads it again with the password typed.
+    ''' </summary>
+    Friend Sub LoadPdfToStop(ByVal file As String)
+        TxtPDF_ToStop.Text = file
+        PageCount = 0
+        ListOfPageToProtect.Items.Clear()
+        ListOfPageToProtect.Items.Add("List of pages", True)
+        Pic_Page.Image = Nothing
+        Dim reader As PdfReader
+        Try
+            reader = pdfSettings.OpenPdf(file, TxtNeededPassword.Text)
+        Catch ex As BadPasswordException
+            LblNeededPass.Visible = True
+            TxtNeededPassword.Visible = True
+            If TxtNeededPassword.Text = "" Then
+                MsgBox("This PDF is protected by a password." & vbCrLf & "Type it in the box ""Enter the password"" and press Enter.", MsgBoxStyle.Information, "Info")
+            Else
+                MsgBox("Wrong password.", MsgBoxStyle.Exclamation, "Err")
+            End If
+            Exit Sub
+        Catch ex As Exception
+            TxtPDF_ToStop.Text = ""
+            MsgBox("This file is not a valid PDF." & vbCrLf & ex.Message, MsgBoxStyle.Exclamation, "Err")
+            Exit Sub
+        End Try
+        PageCount = reader.NumberOfPages
+        reader.Close()
+        For i As Integer = 1 To PageCount
+            ListOfPageToProtect.Items.Add("Page " & i, True)
+        Next
+        If PageCount > 0 Then ListOfPageToProtect.SelectedIndex = 1
+    End Sub
+
+    Private Sub TxtNeededPassword_KeyDown(sender As Object, e As KeyEventArgs) Handles TxtNeededPassword.KeyDown
+        If e.KeyCode = Keys.Enter Then
+            e.SuppressKeyPress = True
+            LoadPdfToStop(TxtPDF_ToStop.Text)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Shows the chosen page, drawn by Ghostscript, unless "Don't load pages" is checked; the
+    ''' watermark shows over the pages it is set for.
+    ''' </summary>
+    Private Sub ListOfPageToProtect_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ListOfPageToProtect.SelectedIndexChanged
+        Dim page As Integer = ListOfPageToProtect.SelectedIndex
+        PicWatermark.Visible = Setwatermark AndAlso ListOfpageWatermark.Contains(page)
+        If page < 1 OrElse Check_loadPage.Checked Then Exit Sub
+        Dim img As String = IO.Path.Combine(Dir_To_Extract_Pages, "Page.png")
+        If Not STP.PageToImage(TxtPDF_ToStop.Text, TxtNeededPassword.Text, page, img, "png16m", 96) Then Exit Sub
+        Using src As System.Drawing.Image = System.Drawing.Image.FromFile(img)
+            Pic_Page.Image = New System.Drawing.Bitmap(src)
+        End Using
+        If Not Zoom_ Then Pic_Page.Height = Pic_Page.Width * Pic_Page.Image.Height \ Pic_Page.Image.Width
+    End Sub
+
+    ''' <summary>
+    ''' Zoom on: the mouse wheel over the page then scales it.
+    ''' </summary>
+    Private Sub TButton3_Click(sender As Object, e As EventArgs) Handles TButton3.Click
+        If Zoom_ Then Exit Sub
+        Zoom_ = True
+        _originalSize = Pic_Page.Size
+        _scale = 1.0F
+    End Sub
+
+    ''' <summary>
+    ''' Zoom off: the page goes back to its original size.
+    ''' </summary>
+    Private Sub TButton2_Click(sender As Object, e As EventArgs) Handles TButton2.Click
+        If Not Zoom_ Then Exit Sub
+        Zoom_ = False
+        _scale = 1.0F
+        Pic_Page.Size = _originalSize
+    End Sub
+
+    ''' <summary>
+    ''' While zooming, each wheel unit scales the page by _scaleDelta (a notch of 120 by 6 %).
+    ''' </summary>
+    Private Sub Pic_Page_MouseWheel(sender As Object, e As MouseEventArgs) Handles Pic_Page.MouseWheel, Panel1.MouseWheel
+        If Not Zoom_ Then Exit Sub
+        _scale = Math.Max(0.1F, _scale + e.Delta * _scaleDelta)
+        Pic_Page.Size = New Size(CInt(_originalSize.Width * _scale), CInt(_originalSize.Height * _scale))
+    End Sub
+
+    Private Sub CheckALLToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CheckALLToolStripMenuItem.Click
+        For i As Integer = 1 To ListOfPageToProtect.Items.Count - 1
+            ListOfPageToProtect.SetItemChecked(i, True)
+        Next
+    End Sub
+
+    Private Sub UncheckALLToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles UncheckALLToolStripMenuItem.Click
+        For i As Integer = 1 To ListOfPageToProtect.Items.Count - 1
+            ListOfPageToProtect.SetItemChecked(i, False)
+        Next
+    End Sub
+
+    Private Sub SaveImageAsToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SaveImageAsToolStripMenuItem.Click
+        If Pic_Page.Image Is Nothing Then
+            MsgBox("No page is shown.", MsgBoxStyle.Exclamation, "Info")
+            Exit Sub
+        End If
+        Dim saveDlg As New SaveFileDialog With {.Filter = "PNG|*.png|JPEG|*.jpg|BMP|*.bmp", .FileName = "Page_" & ListOfPageToProtect.SelectedIndex}
+        If saveDlg.ShowDialog() = DialogResult.OK Then SavePageImage(saveDlg.FileName)
+    End Sub
+
+    ''' <summary>
+    ''' Saves the page shown, as JPEG or BMP by the file's extension, else as PNG.
+    ''' </summary>
+    Friend Sub SavePageImage(ByVal file As String)
+        Select Case IO.Path.GetExtension(file).ToUpper
+            Case ".JPG", ".JPEG"
+                Pic_Page.Image.Save(file, Imaging.ImageFormat.Jpeg)
+            Case ".BMP"
+                Pic_Page.Image.Save(file, Imaging.ImageFormat.Bmp)
+            Case Else
+                Pic_Page.Image.Save(file, Imaging.ImageFormat.Png)
+        End Select
+    End Sub
+
+    ''' <summary>
+    ''' Starts the protect run on MyThread with the SETTINGS tab's choices, read here: each checked
+    ''' page is drawn to an image by Ghostscript, watermarked where set, and the images make the
+    ''' new PDF in the Stop Copy output directory.
+    ''' </summary>
+    Private Sub BtnProtectPdf_Click(sender As Object, e As EventArgs) Handles BtnProtectPdf.Click
+        Dim file As String = TxtPDF_ToStop.Text
+        Dim password As String = TxtNeededPassword.Text
+        If Not IO.File.Exists(file) Then
+            MsgBox("Please select a PDF file.", MsgBoxStyle.Exclamation, "Info")
+            Exit Sub
+        End If
+        Try
+            pdfSettings.OpenPdf(file, password).Close()
+        Catch ex As Exception
+            MsgBox("The PDF can't be opened: check its password." & vbCrLf & ex.Message, MsgBoxStyle.Exclamation, "Err")
+            Exit Sub
+        End Try
+        Dim pages As New List(Of Integer)
+        For i As Integer = 1 To ListOfPageToProtect.Items.Count - 1
+            If ListOfPageToProtect.GetItemChecked(i) Then pages.Add(i)
+        Next
+        If pages.Count = 0 Then
+            MsgBox("Please check the pages to protect.", MsgBoxStyle.Exclamation, "Info")
+            Exit Sub
+        End If
+
+        Dim dpi As Integer = If(StLargeSize.Checked, 300, If(StMediumSize.Checked, 150, 100))
+        Dim device As String = If(Use_black_white.Checked, "pngmono", If(StGray.Checked, "pnggray", "png16m"))
+        Dim usePass As Boolean = Checkbox_UsePass_ToStop.Checked
+        Dim owner As String = If(usePass, TxtOwnerPass_ToStop.Text, "")
+        Dim user As String = If(usePass, TxtUserPass_ToStop.Text, "")
+        Dim savePass As Boolean = Saveusedpasswords.Checked AndAlso usePass
+        Dim stopPrinting As Boolean = StPrinting.Checked, stopCopy As Boolean = StSnapshot.Checked
+        Dim stopModify As Boolean = StModify.Checked, compression As Boolean = StCompression.Checked
+        ' The watermark as the preview shows it: its image, and its place as fractions of the page.
+        Dim mark As System.Drawing.Bitmap = Nothing
+        Dim place As System.Drawing.RectangleF
+        Dim markPages As New List(Of Integer)(ListOfpageWatermark)
+        Dim underText As Boolean = WatermarkPosition
+        If Setwatermark AndAlso PicWatermark.Image IsNot Nothing Then
+            mark = New System.Drawing.Bitmap(PicWatermark.Image)
+            place = New System.Drawing.RectangleF(PicWatermark.Left / Pic_Page.Width, PicWatermark.Top / Pic_Page.Height, PicWatermark.Width / Pic_Page.Width, PicWatermark.Height / Pic_Page.Height)
+        End If
+        ' Extracted images: Images Type names the Ghostscript device; the copies with the watermark
+        ' are saved by GDI+, which writes no PSD (PNG then).
+        Dim extractOriginal As Boolean = StExtractOriginal.Checked
+        Dim extractMarked As Boolean = StExtractwithwatermark.Checked
+        Dim extractDir As String = Nothing
+        If extractOriginal OrElse extractMarked Then extractDir = IO.Path.Combine(DirToExtractPicture, IO.Path.GetFileNameWithoutExtension(file))
+        Dim extDevice As String = "png16m", ext As String = ".png", format As Imaging.ImageFormat = Imaging.ImageFormat.Png
+        Select Case ComBoImageType.Text
+            Case "JPEG" : extDevice = "jpeg" : ext = ".jpg" : format = Imaging.ImageFormat.Jpeg
+            Case "BMP" : extDevice = "bmp16m" : ext = ".bmp" : format = Imaging.ImageFormat.Bmp
+            Case "TIFF" : extDevice = "tiff24nc" : ext = ".tif" : format = Imaging.ImageFormat.Tiff
+            Case "PSD" : extDevice = "psdrgb" : ext = ".psd"
+            Case "ALPHA" : extDevice = "pngalpha"
+        End Select
+        Dim markedExt As String = If(format Is Imaging.ImageFormat.Png, ".png", ext)
+        Dim outDir As String = txt_StOutputDirectory.Text
+        ProtectedPdf = IO.Path.Combine(outDir, IO.Path.GetFileNameWithoutExtension(file) & "_protected.pdf")
+        Dim output As String = ProtectedPdf
+
+        CheckStopProcess.Checked = False
+        BtnProtectPdf.Enabled = False
+        BtnStopProcess.Enabled = True
+        ProgressBarX1.Value = 0
+        XVisualTabControl1.percentage = 0
+        XVisualTabControl1.SetWaiting = True
+        LblStStatus.Text = "Protecting " & IO.Path.GetFileName(file)
+
+        MyThread = New Threading.Thread(
+            Sub()
+                Dim status As String
+                Dim done As Integer = 0
+                Dim ok As Boolean = False
+                Try
+                    IO.Directory.CreateDirectory(outDir)
+                    Dim reader As PdfReader = pdfSettings.OpenPdf(file, password)
+                    Dim images As New List(Of String)
+                    Dim sizes As New List(Of iTextSharp.text.Rectangle)
+                    For Each page As Integer In pages
+                        Dim img As String = IO.Path.Combine(Dir_To_Extract_ListProtected_Page, "Page_" & page & ".png")
+                        If Not STP.PageToImage(file, password, page, img, device, dpi) Then Throw New Exception("Ghostscript could not draw page " & page & ".")
+                        If mark IsNot Nothing AndAlso markPages.Contains(page) Then
+                            Dim marked As System.Drawing.Bitmap
+                            Using src As System.Drawing.Image = System.Drawing.Image.FromFile(img)
+                                marked = STP.AddWatermark(src, mark, place, underText)
+                            End Using
+                            marked.Save(img, Imaging.ImageFormat.Png)
+                            marked.Dispose()
+                        End If
+                        If extractOriginal Then STP.PageToImage(file, password, page, IO.Path.Combine(extractDir, "Page_" & page & ext), extDevice, dpi)
+                        If extractMarked Then
+                            IO.Directory.CreateDirectory(extractDir)
+                            Using src As System.Drawing.Image = System.Drawing.Image.FromFile(img)
+                                src.Save(IO.Path.Combine(extractDir, "Page_" & page & "_watermark" & markedExt), format)
+                            End Using
+                        End If
+                        images.Add(img)
+                        sizes.Add(reader.GetPageSizeWithRotation(page))
+                        done += 1
+                        Me.Invoke(Sub()
+                                      ProgressBarX1.Value = done * 100 \ pages.Count
+                                      XVisualTabControl1.percentage = ProgressBarX1.Value
+                                      LblStStatus.Text = "Page " & done & " of " & pages.Count & " protected"
+                                  End Sub)
+                        ' Stop process: the run ends after the page in hand.
+                        If CBool(Me.Invoke(Function() CheckStopProcess.Checked)) Then Exit For
+                    Next
+                    reader.Close()
+                    ProtectPDF.ImagesToPdf(images, sizes, output, owner, user, stopPrinting, stopCopy, stopModify, compression)
+                    If savePass Then STP.SavePass(output, owner, user)
+                    ok = True
+                    status = If(done < pages.Count, "Stopped after " & done & " of " & pages.Count & " pages: ", "Finished: ") & output
+                Catch ex As Exception
+                    status = "Failed: " & ex.Message
+                End Try
+                Me.Invoke(Sub() EndProtect(status, ok, output))
+            End Sub) With {.IsBackground = True}
+        MyThread.Start()
+    End Sub
+
+    ''' <summary>
+    ''' Ends a protect run on the form's thread: shows its status, gives the buttons back and,
+    ''' with "Run Protected File", opens the result with the system's viewer.
+    ''' </summary>
+    Private Sub EndProtect(ByVal status As String, ByVal ok As Boolean, ByVal output As String)
+        XVisualTabControl1.SetWaiting = False
+        BtnProtectPdf.Enabled = True
+        BtnStopProcess.Enabled = False
+        LblStStatus.Text = status
+        RunEnded(status)
+        If Not ok Then
+            MsgBox(status, MsgBoxStyle.Exclamation, "Err")
+        ElseIf RunProtectedFile_.Checked OrElse StRunFile.Checked Then
+            Try
+                Process.Start(output)
+            Catch ex As Exception
+                MsgBox("The protected file can't be opened: " & ex.Message, MsgBoxStyle.Exclamation, "Err")
+            End Try
+        End If
+    End Sub
+
+    Private Sub BtnStopProcess_Click(sender As Object, e As EventArgs) Handles BtnStopProcess.Click
+        CheckStopProcess.Checked = True
+        LblStStatus.Text = "Stopping after the page in hand"
+    End Sub
+
+    ''' <summary>
+    ''' Click comes before the toggle: Checked is the old value.
+    ''' </summary>
+    Private Sub Checkbox_UsePass_ToStop_Click(sender As Object, e As EventArgs) Handles Checkbox_UsePass_ToStop.Click
+        TxtOwnerPass_ToStop.Enabled = Not Checkbox_UsePass_ToStop.Checked
+        TxtUserPass_ToStop.Enabled = Not Checkbox_UsePass_ToStop.Checked
+    End Sub
+
+    Private Sub Checkbox_HidePass_ToStop_Click(sender As Object, e As EventArgs) Handles Checkbox_HidePass_ToStop.Click
+        TxtOwnerPass_ToStop.UseSystemPasswordChar = Not Checkbox_HidePass_ToStop.Checked
+        TxtUserPass_ToStop.UseSystemPasswordChar = Not Checkbox_HidePass_ToStop.Checked
+    End Sub
+
+    ''' <summary>
+    ''' Turning extraction on asks for the folder the images go into.
+    ''' </summary>
+    Private Sub StExtractOriginal_Click(sender As Object, e As EventArgs) Handles StExtractOriginal.Click
+        If StExtractOriginal.Checked Then Exit Sub
+        FolderDlg.SelectedPath = DirToExtractPicture
+        If FolderDlg.ShowDialog() = DialogResult.OK Then DirToExtractPicture = FolderDlg.SelectedPath
+    End Sub
+
+    Private Sub BtnAddwatermark_Click(sender As Object, e As EventArgs) Handles BtnAddwatermark.Click
+        If Not IO.File.Exists(TxtPDF_ToStop.Text) Then
+            MsgBox("Please select a PDF file first.", MsgBoxStyle.Exclamation, "Info")
+            Exit Sub
+        End If
+        Dim dialog As New watermarkForm
+        dialog.ShowDialog(Me)
+    End Sub
+
+    ''' <summary>
+    ''' Clears the watermark as watermarkForm's exit button does.
+    ''' </summary>
+    Private Sub BtnRemoveWatermark_Click(sender As Object, e As EventArgs) Handles BtnRemoveWatermark.Click
+        PicWatermark.Image = Nothing
+        ListOfpageWatermark.Clear()
+        Setwatermark = False
+        watermarkImagePath = Nothing
+    End Sub
+
+#End Region
 
     'Form remplace la méthode Dispose pour nettoyer la liste des composants.
     <System.Diagnostics.DebuggerNonUserCode()> _

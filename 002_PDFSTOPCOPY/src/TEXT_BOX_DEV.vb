@@ -95,6 +95,8 @@ Class THScrollBar
     Inherits Control
 
     Public Sub New()
+        ' The designer and OnHandleCreated set a Transparent BackColor, which throws without this.
+        SetStyle(ControlStyles.SupportsTransparentBackColor, True)
     End Sub
 
     Private MiniVal_ As Integer
