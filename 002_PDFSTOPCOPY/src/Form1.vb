@@ -227,9 +227,13 @@ Partial Public Class Form1
         End Try
         PageCount = reader.NumberOfPages
         reader.Close()
+        ' No repaint while the items go in: under Mono a repaint there (TcheckedListBox.OnDrawItem
+        ' checks item 0) can leave the item being added unchecked.
+        ListOfPageToProtect.BeginUpdate()
         For i As Integer = 1 To PageCount
             ListOfPageToProtect.Items.Add("Page " & i, True)
         Next
+        ListOfPageToProtect.EndUpdate()
         If PageCount > 0 Then ListOfPageToProtect.SelectedIndex = 1
     End Sub
 
@@ -279,10 +283,18 @@ Partial Public Class Form1
     ''' <summary>
     ''' While zooming, each wheel unit scales the page by _scaleDelta (a notch of 120 by 6 %).
     ''' </summary>
-    Private Sub Pic_Page_MouseWheel(sender As Object, e As MouseEventArgs) Handles Pic_Page.MouseWheel, Panel1.MouseWheel
+    Private Sub Pic_Page_MouseWheel(sender As Object, e As MouseEventArgs) Handles Pic_Page.MouseWheel
         If Not Zoom_ Then Exit Sub
         _scale = Math.Max(0.1F, _scale + e.Delta * _scaleDelta)
         Pic_Page.Size = New Size(CInt(_originalSize.Width * _scale), CInt(_originalSize.Height * _scale))
+    End Sub
+
+    ''' <summary>
+    ''' The wheel goes to the focused control: while zooming, the page takes the focus under the
+    ''' mouse.
+    ''' </summary>
+    Private Sub Pic_Page_MouseEnter(sender As Object, e As EventArgs) Handles Pic_Page.MouseEnter
+        If Zoom_ Then Pic_Page.Focus()
     End Sub
 
     Private Sub CheckALLToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CheckALLToolStripMenuItem.Click
