@@ -83,7 +83,7 @@ Public Class StopCopyTests
         Assert.Equal(1, form.ListOfPageToProtect.Items.Count)
 
         form.TxtNeededPassword.Text = "open"
-        form.LoadPdfToStop(file)
+        GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(form.TxtNeededPassword, {New KeyEventArgs(Keys.Enter)})
         Assert.Equal(2, form.PageCount)
 
         Dim notPdf As String = Path.Combine(Dir, "notes.pdf")
