@@ -1,5 +1,3 @@
-Imports iTextSharp.text.pdf
-
 Namespace StopCopy
     ''' <summary>
     ''' Reads what the program needs to know of a PDF.
