@@ -164,13 +164,147 @@ Partial Public Class Form1
 
     ''' <summary>
     ''' Called when a protect or merge run ends (finished, stopped or failed): with "Save log file"
-    ''' on, a dated line goes into the log file beside the program.
+    ''' on, a dated line goes into the log file beside the program; with "Use sound alert" on, the
+    ''' resource Finish plays.
     ''' </summary>
     Private Sub RunEnded(ByVal status As String)
         If SaveLog.Checked Then
             IO.File.AppendAllText(IO.Path.Combine(Application.StartupPath, "PDFSTOPCOPY.log"), Now.ToString("yyyy-MM-dd HH:mm:ss") & " " & status & vbCrLf)
         End If
+        If Usesoundalert.Checked Then
+            ' No sound device must not break the run.
+            Try
+                My.Computer.Audio.Play(My.Resources.Finish, AudioPlayMode.Background)
+            Catch ex As Exception
+            End Try
+        End If
     End Sub
+
+#Region "SETTINGS"
+
+    ''' <summary>
+    ''' The settings file beside the program: one name=value line per setting, the name being
+    ''' the SETTINGS control's own, plus the username line that registration rewrites.
+    ''' </summary>
+    Private ReadOnly Property ConfigFile As String
+        Get
+            Return IO.Path.Combine(Application.StartupPath, "Configuration.ini")
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' Start: default folders made, saved settings put into the SETTINGS tab, licence state read.
+    ''' </summary>
+    Private Sub Form1_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
+        Dim docs As String = IO.Path.Combine(My.Computer.FileSystem.SpecialDirectories.MyDocuments, "PDF STOP COPY")
+        Dim temp As String = IO.Path.Combine(IO.Path.GetTempPath(), "PDF STOP COPY")
+        watermarkDirectoty = IO.Path.Combine(Application.StartupPath, "watermark")
+        DirToExtractPicture = IO.Path.Combine(docs, "Extracted images")
+        DirToOutput_ProtectedPdf = IO.Path.Combine(docs, "Protected")
+        DircToOutput_MergedPdf = IO.Path.Combine(docs, "Merged")
+        Dir_To_Extract_Pages = IO.Path.Combine(temp, "Pages")
+        Dir_To_Extract_ListProtected_Page = IO.Path.Combine(temp, "Protected pages")
+        Dir_To_Extract_Merged = IO.Path.Combine(temp, "Merged pages")
+
+        If Not IO.File.Exists(ConfigFile) Then
+            IO.File.WriteAllText(ConfigFile, My.Resources.Configuration)
+        End If
+        For Each line As String In IO.File.ReadAllLines(ConfigFile)
+            Dim found As Control() = TabPage3.Controls.Find(line.Split("="c)(0), True)
+            Dim value As String = line.Substring(line.IndexOf("="c) + 1)
+            If found.Length = 0 Then Continue For
+            If TypeOf found(0) Is TCheckbox OrElse TypeOf found(0) Is TRadioButton Then
+                CObj(found(0)).Checked = CBool(value)
+            ElseIf found(0) Is ComBoImageType Then
+                ComBoImageType.SelectedIndex = ComBoImageType.Items.IndexOf(value)
+            ElseIf value <> "" Then
+                found(0).Text = value
+            End If
+        Next
+        If txt_StOutputDirectory.Text <> "" Then DirToOutput_ProtectedPdf = txt_StOutputDirectory.Text
+        If txt_MergeOutputdirectory.Text <> "" Then DircToOutput_MergedPdf = txt_MergeOutputdirectory.Text
+
+        For Each folder As String In {watermarkDirectoty, DirToExtractPicture, DirToOutput_ProtectedPdf, DircToOutput_MergedPdf, Dir_To_Extract_Pages, Dir_To_Extract_ListProtected_Page, Dir_To_Extract_Merged}
+            IO.Directory.CreateDirectory(folder)
+        Next
+        txt_StOutputDirectory.Text = DirToOutput_ProtectedPdf
+        txt_MergeOutputdirectory.Text = DircToOutput_MergedPdf
+        Txt_Output_Directory_To_Merge.Text = DircToOutput_MergedPdf
+
+        TrayIcon.Icon = Me.Icon
+        RegistrationForm.ShowLicenseState(Me)
+    End Sub
+
+    Private Sub TButton13_Click(ByVal sender As Object, ByVal e As EventArgs) Handles TButton13.Click
+        If FolderDlg.ShowDialog() = DialogResult.OK Then
+            DirToOutput_ProtectedPdf = FolderDlg.SelectedPath
+            txt_StOutputDirectory.Text = DirToOutput_ProtectedPdf
+        End If
+    End Sub
+
+    Private Sub TButton14_Click(ByVal sender As Object, ByVal e As EventArgs) Handles TButton14.Click
+        If FolderDlg.ShowDialog() = DialogResult.OK Then
+            DircToOutput_MergedPdf = FolderDlg.SelectedPath
+            txt_MergeOutputdirectory.Text = DircToOutput_MergedPdf
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Writes each setting line of Configuration.ini from its control; other lines, such as
+    ''' username, stay as they are.
+    ''' </summary>
+    Private Sub BtnSaveSettings_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BtnSaveSettings.Click
+        If Not IO.File.Exists(ConfigFile) Then
+            IO.File.WriteAllText(ConfigFile, My.Resources.Configuration)
+        End If
+        Dim lines As String() = IO.File.ReadAllLines(ConfigFile)
+        For i As Integer = 0 To lines.Length - 1
+            Dim found As Control() = TabPage3.Controls.Find(lines(i).Split("="c)(0), True)
+            If found.Length = 0 Then Continue For
+            If TypeOf found(0) Is TCheckbox OrElse TypeOf found(0) Is TRadioButton Then
+                lines(i) = found(0).Name & "=" & CObj(found(0)).Checked.ToString()
+            Else
+                lines(i) = found(0).Name & "=" & found(0).Text
+            End If
+        Next
+        IO.File.WriteAllLines(ConfigFile, lines)
+        MsgBox("Settings saved", MsgBoxStyle.Information, "Info")
+    End Sub
+
+    Private Sub BtnLicenseKey_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BtnLicenseKey.Click
+        Dim registration As New RegistrationForm
+        registration.ShowDialog()
+    End Sub
+
+    Private Sub BtnAbout_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BtnAbout.Click
+        MsgBox("PDF STOP COPY 1.0.0" & vbCrLf & RegistrationStatus, MsgBoxStyle.Information, "About")
+    End Sub
+
+    Private Sub BtnExitApplication_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BtnExitApplication.Click
+        Me.Close()
+    End Sub
+
+    ''' <summary>
+    ''' With "Minimize to system Tray" on, a minimized window hides; the tray icon brings it back.
+    ''' </summary>
+    Private Sub Form1_Resize(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Resize
+        If Minimizetosystray.Checked AndAlso WindowState = FormWindowState.Minimized Then
+            Hide()
+        End If
+    End Sub
+
+    Private Sub TrayIcon_DoubleClick(ByVal sender As Object, ByVal e As EventArgs) Handles TrayIcon.DoubleClick
+        Show()
+        WindowState = FormWindowState.Normal
+        Activate()
+    End Sub
+
+    Private Sub TButton5_Click(ByVal sender As Object, ByVal e As EventArgs) Handles TButton5.Click
+        Dim passwords As New FormDisplayPassword
+        passwords.ShowDialog()
+    End Sub
+
+#End Region
 
     'Form remplace la méthode Dispose pour nettoyer la liste des composants.
     <System.Diagnostics.DebuggerNonUserCode()> _

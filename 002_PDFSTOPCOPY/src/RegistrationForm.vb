@@ -6,49 +6,16 @@ Public Class RegistrationForm
 
     Private Sub GtnRegister_Click(sender As Object, e As EventArgs) Handles GtnRegister.Click
         Dim registerManage As New LicenseManager.RegistrationManager
-        Dim licensemanagers As New LicenseManager.LicenseManager()
         Dim cript As New LicenseManager.CryptDecrypt
 
         Try
             ' A failed check does nothing: no message, and the title stays as it was.
             If registerManage.CheckRegistrationKey(Txtname.Text, Txtkey.Text, TxtCode.Text) Then
 
-                Dim dataC As New List(Of String)
                 ' The success message comes before the saved licence file is read, so a file that
                 ' turns out unreadable shows up only in the title.
                 MsgBox("Thank you! Your registration was successful!", vbInformation, "Succes")
-                dataC = licensemanagers.CheckLicenseFile("", "", "", Path.Combine(Application.StartupPath, "LicenseDetails.dat"))
-                If dataC Is Nothing Then
-                    Form1.Text = "PDF STOP COPY 1.0.0 " & cript.Strhjdkspoaiejfhdksnfd("857882697173838469826968")
-                Else
-                    If dataC.Contains(cript.Strhjdkspoaiejfhdksnfd("76736769788369327569893269888073826968")) Then
-                        Form1.Text = "PDF STOP COPY 1.0.0 " & cript.Strhjdkspoaiejfhdksnfd("76736769788369327569893269888073826968")
-                        STP.User_name = "76736769788369327569893269888073826968"
-                        STP.DayL = "76736769788369327569893269888073826968"
-                        STP.RegFormat = "76736769788369327569893269888073826968"
-                    Else
-                        Dim dd As String = ""
-                        ' The day count is tested before conversion, so a raw value of "30" gives
-                        ' "   {30  Days }".
-                        If IsNumeric(dataC(1)) Then
-                            dd = "   {" & dataC(1) & "  Days }"
-                        Else
-                            dd = "   {" & dataC(1) & "  }"
-                        End If
-                        ' The title uses the raw list values. The STP fields get the converted
-                        ' ones below.
-                        Form1.Text = "PDF STOP COPY 1.0.0 " & cript.Strhjdkspoaiejfhdksnfd("826971738384698269683284793258") & " " & dataC(0) & dd
-                        STP.User_name = dataC(0)
-                        STP.DayL = dataC(1)
-                        ' The list must hold at least three items. With fewer, this throws after
-                        ' the title is set, and the handler below replaces the title.
-                        STP.RegFormat = dataC(2)
-                        STP.RegFormat = cript.Lkpdrstubxgjkdsjr(STP.RegFormat)
-                        STP.DayL = cript.Lkpdrstubxgjkdsjr(STP.DayL)
-                        STP.User_name = cript.Lkpdrstubxgjkdsjr(STP.User_name)
-                    End If
-
-                End If
+                ShowLicenseState(Form1)
 
             End If
         Catch ex As Exception
@@ -57,6 +24,55 @@ Public Class RegistrationForm
             Form1.Text = "PDF STOP COPY 1.0.0 " & cript.Strhjdkspoaiejfhdksnfd("857882697173838469826968")
         End Try
 
+    End Sub
+
+    ''' <summary>
+    ''' Reads LicenseDetails.dat in the startup folder and sets the form's title, its
+    ''' RegistrationStatus and the STP licence fields from it. A missing or bad file gives the
+    ''' unregistered title.
+    ''' </summary>
+    Public Shared Sub ShowLicenseState(ByVal form As Form1)
+        Dim licensemanagers As New LicenseManager.LicenseManager()
+        Dim cript As New LicenseManager.CryptDecrypt
+
+        Try
+            Dim dataC As New List(Of String)
+            dataC = licensemanagers.CheckLicenseFile("", "", "", Path.Combine(Application.StartupPath, "LicenseDetails.dat"))
+            If dataC Is Nothing Then
+                form.Text = "PDF STOP COPY 1.0.0 " & cript.Strhjdkspoaiejfhdksnfd("857882697173838469826968")
+            Else
+                If dataC.Contains(cript.Strhjdkspoaiejfhdksnfd("76736769788369327569893269888073826968")) Then
+                    form.Text = "PDF STOP COPY 1.0.0 " & cript.Strhjdkspoaiejfhdksnfd("76736769788369327569893269888073826968")
+                    STP.User_name = "76736769788369327569893269888073826968"
+                    STP.DayL = "76736769788369327569893269888073826968"
+                    STP.RegFormat = "76736769788369327569893269888073826968"
+                Else
+                    Dim dd As String = ""
+                    ' The day count is tested before conversion, so a raw value of "30" gives
+                    ' "   {30  Days }".
+                    If IsNumeric(dataC(1)) Then
+                        dd = "   {" & dataC(1) & "  Days }"
+                    Else
+                        dd = "   {" & dataC(1) & "  }"
+                    End If
+                    ' The title uses the raw list values. The STP fields get the converted
+                    ' ones below.
+                    form.Text = "PDF STOP COPY 1.0.0 " & cript.Strhjdkspoaiejfhdksnfd("826971738384698269683284793258") & " " & dataC(0) & dd
+                    STP.User_name = dataC(0)
+                    STP.DayL = dataC(1)
+                    ' The list must hold at least three items. With fewer, this throws after
+                    ' the title is set, and the Catch below replaces the title.
+                    STP.RegFormat = dataC(2)
+                    STP.RegFormat = cript.Lkpdrstubxgjkdsjr(STP.RegFormat)
+                    STP.DayL = cript.Lkpdrstubxgjkdsjr(STP.DayL)
+                    STP.User_name = cript.Lkpdrstubxgjkdsjr(STP.User_name)
+                End If
+
+            End If
+        Catch ex As Exception
+            form.Text = "PDF STOP COPY 1.0.0 " & cript.Strhjdkspoaiejfhdksnfd("857882697173838469826968")
+        End Try
+        form.RegistrationStatus = form.Text.Substring("PDF STOP COPY 1.0.0 ".Length)
     End Sub
 
     Private Sub BtnLoadRegistration_Click(sender As Object, e As EventArgs) Handles BtnLoadRegistration.Click
