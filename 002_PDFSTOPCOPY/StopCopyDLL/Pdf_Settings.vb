@@ -25,29 +25,5 @@ Namespace StopCopy
                 reader.Close()
             End Try
         End Function
-
-        ''' <summary>
-        ''' Whether the PDF is encrypted (opened with the password when one is given).
-        ''' </summary>
-        Public Function IsEncrypted(ByVal file As String, ByVal password As String) As Boolean
-            Dim reader As PdfReader = OpenPdf(file, password)
-            Try
-                Return reader.IsEncrypted()
-            Finally
-                reader.Close()
-            End Try
-        End Function
-
-        ''' <summary>
-        ''' The number of pages of the PDF.
-        ''' </summary>
-        Public Function GetPageCount(ByVal file As String, ByVal password As String) As Integer
-            Dim reader As PdfReader = OpenPdf(file, password)
-            Try
-                Return reader.NumberOfPages
-            Finally
-                reader.Close()
-            End Try
-        End Function
     End Class
 End Namespace

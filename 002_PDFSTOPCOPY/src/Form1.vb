@@ -222,14 +222,18 @@ Partial Public Class Form1
         row.SubItems.AddRange({file, "", "", "", "", ""})
         row.Checked = True
         Try
+            Dim reader As PdfReader
             Try
-                row.SubItems(2).Text = If(pdfSettings.IsEncrypted(file, password), "Yes", "No")
+                reader = pdfSettings.OpenPdf(file, password)
             Catch ex As BadPasswordException When password Is Nothing
                 row.SubItems(2).Text = "Yes"
                 password = InputBox("Password of " & IO.Path.GetFileName(file) & " :", "Password needed")
+                reader = pdfSettings.OpenPdf(file, password)
             End Try
+            row.SubItems(2).Text = If(reader.IsEncrypted(), "Yes", "No")
             row.SubItems(3).Text = password
-            row.SubItems(5).Text = CStr(pdfSettings.GetPageCount(file, password))
+            row.SubItems(5).Text = CStr(reader.NumberOfPages)
+            reader.Close()
             row.SubItems(4).Text = "Ready"
         Catch ex As Exception
             row.SubItems(4).Text = "Can't read: " & ex.Message
