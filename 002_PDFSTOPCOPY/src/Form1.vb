@@ -294,8 +294,11 @@ Partial Public Class Form1
     End Sub
 
     Private Sub TrayIcon_DoubleClick(ByVal sender As Object, ByVal e As EventArgs) Handles TrayIcon.DoubleClick
+        ' The window is still minimized while it is shown again: Resize must not hide it then.
+        RemoveHandler Resize, AddressOf Form1_Resize
         Show()
         WindowState = FormWindowState.Normal
+        AddHandler Resize, AddressOf Form1_Resize
         Activate()
     End Sub
 
