@@ -114,7 +114,7 @@ Public Class SettingsTests
         Using form As Form1 = Started()
             form.SaveLog.Checked = True
             form.Usesoundalert.Checked = True
-            GetType(Form1).GetMethod("RunEnded", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(form, {"Finished"})
+            GetType(Form1).GetMethod("RunEnded", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(form, {"Finished", True})
         End Using
         Assert.EndsWith(" Finished", File.ReadAllLines(log).Single())
         File.Delete(log)

@@ -165,14 +165,14 @@ Partial Public Class Form1
 
     ''' <summary>
     ''' Called when a protect or merge run ends (finished, stopped or failed): with "Save log file"
-    ''' on, a dated line goes into the log file beside the program; with "Use sound alert" on, the
-    ''' resource Finish plays.
+    ''' on, a dated line goes into the log file beside the program; with "Use sound alert" on, a
+    ''' finished run plays the resource Finish.
     ''' </summary>
-    Private Sub RunEnded(ByVal status As String)
+    Private Sub RunEnded(ByVal status As String, ByVal finished As Boolean)
         If SaveLog.Checked Then
             IO.File.AppendAllText(IO.Path.Combine(Application.StartupPath, "PDFSTOPCOPY.log"), Now.ToString("yyyy-MM-dd HH:mm:ss") & " " & status & vbCrLf)
         End If
-        If Usesoundalert.Checked Then
+        If finished AndAlso Usesoundalert.Checked Then
             ' No sound device must not break the run.
             Try
                 My.Computer.Audio.Play(My.Resources.Finish, AudioPlayMode.Background)
@@ -349,6 +349,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub MergeFiles(ByVal rows As List(Of ListViewItem), ByVal files As List(Of String), ByVal passwords As List(Of String), ByVal outputFile As String, ByVal runFile As Boolean)
         Dim status As String
+        Dim finished As Boolean = False
         Dim merged As Integer = 0
         Try
             For i As Integer = 0 To rows.Count - 1
@@ -372,6 +373,7 @@ Partial Public Class Form1
                 If StopMerge Then Exit For
             Next
             ProtectPDF.CloseMerge()
+            finished = Not StopMerge
             status = If(StopMerge, "Merge stopped: ", "Merge finished: ") & merged & " of " & rows.Count & " files merged into " & outputFile
             If runFile Then Process.Start(outputFile)
         Catch ex As Exception
@@ -380,7 +382,7 @@ Partial Public Class Form1
         Me.Invoke(Sub()
                       LabelStatus_.Text = status
                       XVisualTabControl1.SetWaiting = False
-                      RunEnded(status)
+                      RunEnded(status, finished)
                   End Sub)
     End Sub
 
@@ -689,7 +691,7 @@ Partial Public Class Form1
                 Catch ex As Exception
                     status = "Failed: " & ex.Message
                 End Try
-                Me.Invoke(Sub() EndProtect(status, ok, output))
+                Me.Invoke(Sub() EndProtect(status, ok, ok AndAlso done = pages.Count, output))
             End Sub) With {.IsBackground = True}
         MyThread.Start()
     End Sub
@@ -698,12 +700,12 @@ Partial Public Class Form1
     ''' Ends a protect run on the form's thread: shows its status, gives the buttons back and,
     ''' with "Run Protected File", opens the result with the system's viewer.
     ''' </summary>
-    Private Sub EndProtect(ByVal status As String, ByVal ok As Boolean, ByVal output As String)
+    Private Sub EndProtect(ByVal status As String, ByVal ok As Boolean, ByVal finished As Boolean, ByVal output As String)
         XVisualTabControl1.SetWaiting = False
         BtnProtectPdf.Enabled = True
         BtnStopProcess.Enabled = False
         LblStStatus.Text = status
-        RunEnded(status)
+        RunEnded(status, finished)
         If Not ok Then
             MsgBox(status, MsgBoxStyle.Exclamation, "Err")
         ElseIf RunProtectedFile_.Checked OrElse StRunFile.Checked Then
