@@ -1,4 +1,3 @@
-Imports System.Drawing.Drawing2D
 ''' <summary>
 ''' Shapes, pens and brushes shared by the custom controls.
 ''' </summary>
@@ -6,8 +5,8 @@ Module Draw
     ''' <summary>
     ''' A rectangle with corners rounded by Slope pixels.
     ''' </summary>
-    Public Function RoundRect(ByVal Rectangle As Rectangle, ByVal Slope As Integer) As GraphicsPath
-        Dim P As New GraphicsPath()
+    Public Function RoundRect(ByVal Rectangle As Rectangle, ByVal Slope As Integer) As Drawing2D.GraphicsPath
+        Dim P As New Drawing2D.GraphicsPath()
         Dim D As Integer = Math.Max(1, Slope * 2)
         P.AddArc(Rectangle.X, Rectangle.Y, D, D, 180, 90)
         P.AddArc(Rectangle.Right - D, Rectangle.Y, D, D, 270, 90)
@@ -17,11 +16,11 @@ Module Draw
         Return P
     End Function
 
-    Public Function RoundRect(ByVal X As Integer, ByVal Y As Integer, ByVal Width As Integer, ByVal Height As Integer, ByVal Slope As Integer) As GraphicsPath
+    Public Function RoundRect(ByVal X As Integer, ByVal Y As Integer, ByVal Width As Integer, ByVal Height As Integer, ByVal Slope As Integer) As Drawing2D.GraphicsPath
         Return RoundRect(New Rectangle(X, Y, Width, Height), Slope)
     End Function
 
-    Public Function CreateRound(ByVal X As Integer, ByVal Y As Integer, ByVal Width As Integer, ByVal Height As Integer, ByVal Slope As Integer) As GraphicsPath
+    Public Function CreateRound(ByVal X As Integer, ByVal Y As Integer, ByVal Width As Integer, ByVal Height As Integer, ByVal Slope As Integer) As Drawing2D.GraphicsPath
         Return RoundRect(New Rectangle(X, Y, Width, Height), Slope)
     End Function
 

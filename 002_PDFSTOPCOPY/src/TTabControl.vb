@@ -1,4 +1,3 @@
-Imports System.Drawing.Drawing2D
 ''' <summary>
 ''' Tab control that draws its own tab headers, with the text upright whatever the alignment. While
 ''' SetWaiting is True a waiting box over the selected page shows WatingText and the percentage.
@@ -104,7 +103,7 @@ Public Class TTabControl
 
     Private Sub WaitBox_Paint(ByVal sender As Object, ByVal e As PaintEventArgs) Handles WaitBox.Paint
         Dim G As Graphics = e.Graphics
-        G.SmoothingMode = SmoothingMode.AntiAlias
+        G.SmoothingMode = Drawing2D.SmoothingMode.AntiAlias
         G.DrawRectangle(New Pen(Color.FromArgb(0, 191, 255)), 0, 0, WaitBox.Width - 1, WaitBox.Height - 1)
         Dim Ring As New Rectangle((WaitBox.Width - RectangleSize_) \ 2, 10, RectangleSize_, RectangleSize_)
         Ring.Inflate(-Thickness_ \ 2, -Thickness_ \ 2)
