@@ -258,6 +258,17 @@ Public Class StopCopyTests
     End Sub
 
     <Fact>
+    Public Sub License_Key_Display_password_and_Add_watermark_dispose_their_dialogs()
+        form.LoadPdfToStop(MakePdf("one.pdf", 1))
+        Dim closed As New List(Of Form)
+        For Each button As Object In {form.BtnLicenseKey, form.TButton5, form.BtnAddwatermark}
+            CloseDialogs(Sub() button.PerformClick(), closed)
+        Next
+        Assert.Equal({"RegistrationForm", "FormDisplayPassword", "watermarkForm"}, closed.Select(Function(f) f.GetType().Name).ToArray())
+        Assert.True(closed.All(Function(f) f.IsDisposed))
+    End Sub
+
+    <Fact>
     Public Sub The_opacity_slider_draws_its_thumb_at_Value_and_dragging_it_raises_Value()
         Using slider As New THScrollBar With {.Size = New Drawing.Size(243, 24), .Maximum = 100, .Value = 50}
             Using picture As New Drawing.Bitmap(243, 24)

@@ -555,8 +555,9 @@ Partial Public Class Form1
             MsgBox("No page is shown.", MsgBoxStyle.Exclamation, "Info")
             Exit Sub
         End If
-        Dim saveDlg As New SaveFileDialog With {.Filter = "PNG|*.png|JPEG|*.jpg|BMP|*.bmp", .FileName = "Page_" & ListOfPageToProtect.SelectedIndex}
-        If saveDlg.ShowDialog() = DialogResult.OK Then SavePageImage(saveDlg.FileName)
+        Using saveDlg As New SaveFileDialog With {.Filter = "PNG|*.png|JPEG|*.jpg|BMP|*.bmp", .FileName = "Page_" & ListOfPageToProtect.SelectedIndex}
+            If saveDlg.ShowDialog() = DialogResult.OK Then SavePageImage(saveDlg.FileName)
+        End Using
     End Sub
 
     ''' <summary>
@@ -749,8 +750,9 @@ Partial Public Class Form1
             MsgBox("Please select a PDF file first.", MsgBoxStyle.Exclamation, "Info")
             Exit Sub
         End If
-        Dim dialog As New watermarkForm
-        dialog.ShowDialog(Me)
+        Using dialog As New watermarkForm
+            dialog.ShowDialog(Me)
+        End Using
     End Sub
 
     ''' <summary>
@@ -857,8 +859,9 @@ Partial Public Class Form1
     End Sub
 
     Private Sub BtnLicenseKey_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BtnLicenseKey.Click
-        Dim registration As New RegistrationForm
-        registration.ShowDialog()
+        Using registration As New RegistrationForm
+            registration.ShowDialog()
+        End Using
     End Sub
 
     Private Sub BtnAbout_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BtnAbout.Click
@@ -888,8 +891,9 @@ Partial Public Class Form1
     End Sub
 
     Private Sub TButton5_Click(ByVal sender As Object, ByVal e As EventArgs) Handles TButton5.Click
-        Dim passwords As New FormDisplayPassword
-        passwords.ShowDialog()
+        Using passwords As New FormDisplayPassword
+            passwords.ShowDialog()
+        End Using
     End Sub
 
 #End Region
