@@ -215,4 +215,18 @@ Public Class MergeTests
         ClickCheckbox(form.Checkbox_HidePass_ToMerge)
         Assert.False(form.TxtOwnerPass_ToMerge.UseSystemPasswordChar OrElse form.TxtUserPass_ToMerge.UseSystemPasswordChar)
     End Sub
+
+    <Fact>
+    Public Sub Run_output_File_that_cant_be_opened_still_ends_Merge_finished()
+        form.AddFileTo_merge(MakePdf("a.pdf", {100}), Nothing)
+        form.RunMergedFile_.Checked = True
+        Dim merged As String = Nothing
+        Try
+            Assert.StartsWith("Err: The merged file can't be opened: ", Assert.Single(CloseDialogs(Sub() merged = Merge())))
+        Finally
+            form.RunMergedFile_.Checked = False
+        End Try
+        Assert.StartsWith("Merge finished: 1 of 1", form.LabelStatus_.Text)
+        Assert.Equal({100}, PageWidths(New iTextSharp.text.pdf.PdfReader(merged)))
+    End Sub
 End Class

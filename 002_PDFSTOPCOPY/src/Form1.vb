@@ -375,14 +375,21 @@ Partial Public Class Form1
             ProtectPDF.CloseMerge()
             finished = Not StopMerge
             status = If(StopMerge, "Merge stopped: ", "Merge finished: ") & merged & " of " & rows.Count & " files merged into " & outputFile
-            If runFile Then Process.Start(outputFile)
         Catch ex As Exception
             status = "Merge failed: " & ex.Message
+            runFile = False
         End Try
         Me.Invoke(Sub()
                       LabelStatus_.Text = status
                       XVisualTabControl1.SetWaiting = False
                       RunEnded(status, finished)
+                      If runFile Then
+                          Try
+                              Process.Start(outputFile)
+                          Catch ex As Exception
+                              MsgBox("The merged file can't be opened: " & ex.Message, MsgBoxStyle.Exclamation, "Err")
+                          End Try
+                      End If
                   End Sub)
     End Sub
 
