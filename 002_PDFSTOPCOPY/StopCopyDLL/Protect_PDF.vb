@@ -27,11 +27,7 @@ Namespace StopCopy
             MergeWriter = If(fastMerge, New PdfCopy(MergeDoc, stream), PdfWriter.GetInstance(MergeDoc, stream))
             If fullCompression Then MergeWriter.SetFullCompression()
             If stopPrinting OrElse stopCopy OrElse stopModify OrElse ownerPassword <> "" OrElse userPassword <> "" Then
-                Dim permissions As Integer = PdfWriter.AllowModifyAnnotations Or PdfWriter.AllowFillIn Or PdfWriter.AllowScreenReaders Or PdfWriter.AllowAssembly
-                If Not stopPrinting Then permissions = permissions Or PdfWriter.AllowPrinting
-                If Not stopCopy Then permissions = permissions Or PdfWriter.AllowCopy
-                If Not stopModify Then permissions = permissions Or PdfWriter.AllowModifyContents
-                MergeWriter.SetEncryption(PdfWriter.STRENGTH128BITS, userPassword, ownerPassword, permissions)
+                MergeWriter.SetEncryption(PdfWriter.STRENGTH128BITS, userPassword, ownerPassword, Rights(stopPrinting, stopCopy, stopModify))
             End If
             MergeWatermark = Nothing
             If watermark IsNot Nothing Then
@@ -126,6 +122,18 @@ Namespace StopCopy
         End Sub
 
         ''' <summary>
+        ''' The rights an encrypted PDF keeps: every one but the stopped ones (printing, degraded
+        ''' printing included; copy; modifying the content).
+        ''' </summary>
+        Private Shared Function Rights(ByVal stopPrinting As Boolean, ByVal stopCopy As Boolean, ByVal stopModify As Boolean) As Integer
+            Dim allowed As Integer = PdfWriter.AllowModifyAnnotations Or PdfWriter.AllowFillIn Or PdfWriter.AllowScreenReaders Or PdfWriter.AllowAssembly
+            If Not stopPrinting Then allowed = allowed Or PdfWriter.AllowPrinting Or PdfWriter.AllowDegradedPrinting
+            If Not stopCopy Then allowed = allowed Or PdfWriter.AllowCopy
+            If Not stopModify Then allowed = allowed Or PdfWriter.AllowModifyContents
+            Return allowed
+        End Function
+
+        ''' <summary>
         ''' Writes a new PDF made only of the page images, in order, each page at its size (from the
         ''' source PDF). With a password or a stopped right the PDF is encrypted (128 bits) with
         ''' the rights left; an empty owner password gets a random one.
@@ -135,12 +143,7 @@ Namespace StopCopy
             Using output As New FileStream(outputFile, FileMode.Create)
                 Dim writer As PdfWriter = PdfWriter.GetInstance(doc, output)
                 If ownerPassword <> "" OrElse userPassword <> "" OrElse stopPrinting OrElse stopCopy OrElse stopModify Then
-                    Dim rights As Integer = PdfWriter.AllowPrinting Or PdfWriter.AllowDegradedPrinting Or PdfWriter.AllowCopy Or PdfWriter.AllowModifyContents Or
-                        PdfWriter.AllowModifyAnnotations Or PdfWriter.AllowFillIn Or PdfWriter.AllowScreenReaders Or PdfWriter.AllowAssembly
-                    If stopPrinting Then rights = rights And Not (PdfWriter.AllowPrinting Or PdfWriter.AllowDegradedPrinting)
-                    If stopCopy Then rights = rights And Not PdfWriter.AllowCopy
-                    If stopModify Then rights = rights And Not PdfWriter.AllowModifyContents
-                    writer.SetEncryption(Text.Encoding.UTF8.GetBytes(If(userPassword, "")), If(String.IsNullOrEmpty(ownerPassword), Nothing, Text.Encoding.UTF8.GetBytes(ownerPassword)), rights, PdfWriter.STRENGTH128BITS)
+                    writer.SetEncryption(Text.Encoding.UTF8.GetBytes(If(userPassword, "")), If(String.IsNullOrEmpty(ownerPassword), Nothing, Text.Encoding.UTF8.GetBytes(ownerPassword)), Rights(stopPrinting, stopCopy, stopModify), PdfWriter.STRENGTH128BITS)
                 End If
                 If fullCompression Then writer.SetFullCompression()
                 doc.Open()
