@@ -176,11 +176,12 @@ Class THScrollBar
         MyBase.OnPaint(e)
         Bar = New Rectangle(10, CInt(Height / 2 - 3), Width - 21, 6)
         Track = New Size(10, Height - 4)
-        Dim Thumb As New Rectangle(Bar.X + CInt(Bar.Width * (Value / Maximum)) - CInt(Track.Width / 2), 2, Track.Width, Track.Height)
+        Dim Filled As Integer = CInt(Bar.Width * (Value / Maximum))
+        Dim Thumb As New Rectangle(Bar.X + Filled - CInt(Track.Width / 2), 2, Track.Width, Track.Height)
         With e.Graphics
             .SmoothingMode = Drawing2D.SmoothingMode.HighQuality
             .FillPath(New SolidBrush(Color.FromArgb(37, 37, 37)), Draw.RoundRect(Bar, 2))
-            .FillRectangle(New SolidBrush(Color.FromArgb(0, 191, 255)), Bar.X, Bar.Y, CInt(Bar.Width * (Value / Maximum)), Bar.Height)
+            .FillRectangle(New SolidBrush(Color.FromArgb(0, 191, 255)), Bar.X, Bar.Y, Filled, Bar.Height)
             .FillPath(New SolidBrush(Color.FromArgb(35, 35, 35)), Draw.RoundRect(Thumb, 2))
             .DrawPath(New Pen(Color.FromArgb(0, 191, 255)), Draw.RoundRect(Thumb, 2))
         End With

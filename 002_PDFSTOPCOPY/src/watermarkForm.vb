@@ -286,8 +286,7 @@ Public Class watermarkForm
         DrawWtareMark(Convert.ToSingle(v_))
     End Sub
     Private Sub Fillwatermark_CheckedChanged()
-        v_ = ThScrollBar1.Value / 100
-        DrawWtareMark(Convert.ToSingle(v_))
+        LowWaterMakr_CheckedChanged()
     End Sub
     Private Sub CustomPicWidth_ValueChanged(sender As Object, e As EventArgs) Handles CustomPicWidth.ValueChanged
         With Form1
