@@ -53,6 +53,8 @@ Public Class MergeTests
         Do While form.XVisualTabControl1.SetWaiting AndAlso Now < until
             Application.DoEvents()
         Loop
+        ' The worker ends just after the waiting box goes, and Start Merge is ignored until it has.
+        CType(GetType(Form1).GetField("MyThread", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(form), Threading.Thread).Join()
         Return Directory.GetFiles(Path.Combine(dir, "out")).Single()
     End Function
 
