@@ -81,6 +81,7 @@ Public Class SettingsTests
         Dim written As String = Path.Combine(Path.GetDirectoryName(GetType(LicenseManager.RegistrationManager).Assembly.Location), "LicenseDetails.dat")
         Using reg As New RegistrationForm
             reg.Show()
+            Assert.Equal({"PDF STOP COPY REGISTRATION", "License Name :"}, {reg.Theme1.Text, reg.LabelX1.Text})
             Assert.Equal({"Info: Invalid License key"}, CloseDialogs(Sub() reg.GtnRegister.PerformClick()))
             reg.Txtname.Text = "Tester Name"
             reg.Txtkey.Text = "ABCDE-FGHIJ-KLMNO-PQRST-UVWXY"

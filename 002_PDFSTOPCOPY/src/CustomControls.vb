@@ -49,9 +49,9 @@ Public Class TButton : Inherits Control
     Protected Overrides Sub OnMouseUp(ByVal e As System.Windows.Forms.MouseEventArgs)
         State = MouseStates.Over
         Invalidate()
-        ' Only a left-button release raises Click; right or middle releases just repaint in the
-        ' Over state.
-        If e.Button = Windows.Forms.MouseButtons.Left Then MyBase.OnClick(Nothing)
+        ' Only a left-button release inside the button raises Click; other releases just repaint
+        ' in the Over state.
+        If e.Button = Windows.Forms.MouseButtons.Left AndAlso ClientRectangle.Contains(e.Location) Then MyBase.OnClick(Nothing)
         MyBase.OnMouseUp(e)
     End Sub
 
@@ -360,7 +360,7 @@ Public Class TListBox
         'DRAW BORDER
         G.DrawPath(New Pen(Color.FromArgb(10, 10, 10)), Draw.RoundRect(Border, 2))
         '********************************
-        e.Graphics.DrawImage(B.Clone, 0, 0) : G.Dispose() : B.Dispose()
+        e.Graphics.DrawImage(B, 0, 0) : G.Dispose() : B.Dispose()
     End Sub
 End Class
 
@@ -402,6 +402,7 @@ Class TcheckedListBox
         G.DrawPath(New Pen(Color.FromArgb(56, 52, 49)), Draw.RoundRect(Border, 2))
 
         G.DrawPath(New Pen(Color.FromArgb(10, 10, 10)), Draw.RoundRect(Border, 2))
+        G.Dispose() : Bitmap.Dispose()
     End Sub
 
     Protected Overrides Sub OnDrawItem(ByVal e As System.Windows.Forms.DrawItemEventArgs)
@@ -470,8 +471,7 @@ Class TProgressBar
         End Get
         Set(ByVal value As Int32)
             _maximum = value
-            ' Maximum is never stored below 1, and Minimum only ever raises it, so the divisions
-            ' by _maximum in OnPaint never divide by zero.
+            ' Maximum is never stored below 1, and Minimum only ever raises it.
             If _maximum < 1 Then _maximum = 1
             If value < _minimum Then _minimum = value
             If value < _value Then _value = value
@@ -523,23 +523,25 @@ Class TProgressBar
         GradientBTN = New LinearGradientBrush(New Rectangle(0, 0, Width - 1, Height - 1), Color.FromArgb(70, 150, 250), Color.FromArgb(40, 80, 135), 90S)
 
         Dim I As Double
-        ' The fill width scales with the value, e.g. Width 201 at 50 of 100 gives 100 px.
-        g.FillPath(GradientBTN, Draw.RoundRect(0, 1, (Width - 1) * _value / _maximum, Height - 3, 3))
-        g.DrawPath(New Pen(color1, 0), Draw.RoundRect(0, 1, (Width - 1) * _value / _maximum, Height - 3, 3))
+        ' The fill width scales with the value's share of the Minimum to Maximum range, e.g. Width
+        ' 201 at 50 of 0 to 100 gives 100 px; at Minimum the bar is empty.
+        Dim Share As Double = (_value - _minimum) / Math.Max(1, _maximum - _minimum)
+        g.FillPath(GradientBTN, Draw.RoundRect(0, 1, (Width - 1) * Share, Height - 3, 3))
+        g.DrawPath(New Pen(color1, 0), Draw.RoundRect(0, 1, (Width - 1) * Share, Height - 3, 3))
         '*****************************
-        If _value > 0 Then
+        If _value > _minimum Then
             g.SmoothingMode = SmoothingMode.AntiAlias
-            g.SetClip(Draw.RoundRect(0, 0, (Width - 1) * _value / _maximum - 1, Height - 1, 3))
+            g.SetClip(Draw.RoundRect(0, 0, (Width - 1) * Share - 1, Height - 1, 3))
             ' Stripes start every 25 px and slant 25 px across the height; the clip keeps them
             ' inside the filled part. For Width 201 at 50 of 100 the fill is 100 px and stripes
             ' start at 0, 25, 50, 75 and 100.
-            For I = 0 To (Width - 1) * _value / _maximum Step 25
+            For I = 0 To (Width - 1) * Share Step 25
                 g.DrawLine(New Pen(New SolidBrush(Color.FromArgb(65, Color.White)), 10), New Point(I, -5), New Point(I + 25, Height + 10))
 
             Next
 
             g.ResetClip()
-            g.DrawLine(New Pen(color2, 0), New Point(2, 1), New Point((Width - 3) * _value / _maximum - 3, 1))
+            g.DrawLine(New Pen(color2, 0), New Point(2, 1), New Point((Width - 3) * Share - 3, 1))
             g.SmoothingMode = SmoothingMode.None
         End If
 

@@ -44,11 +44,12 @@ Public Class TCheckbox
     Protected Overrides Sub OnMouseUp(ByVal e As System.Windows.Forms.MouseEventArgs)
         State = MouseStates.Over
         Invalidate()
-        If e.Button = Windows.Forms.MouseButtons.Left Then
+        If e.Button = Windows.Forms.MouseButtons.Left AndAlso ClientRectangle.Contains(e.Location) Then
             ' Click handlers run before the toggle below, so they still see the old state, and
-            ' they receive Nothing as their EventArgs.
+            ' they receive Nothing as their EventArgs. The toggle goes through Checked, which
+            ' raises CheckedChanged.
             MyBase.OnClick(Nothing)
-            _Checked = Not _Checked
+            Checked = Not _Checked
             Invalidate()
         End If
         MyBase.OnMouseUp(e)
@@ -56,7 +57,7 @@ Public Class TCheckbox
 
     ''' <summary>
     ''' Left empty so the base control never raises Click by itself; Click comes only from the
-    ''' left-button branch of OnMouseUp.
+    ''' left-button branch of OnMouseUp, for a release inside the box.
     ''' </summary>
     Protected Overrides Sub OnClick(ByVal e As EventArgs)
     End Sub

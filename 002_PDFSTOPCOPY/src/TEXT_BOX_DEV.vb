@@ -34,12 +34,18 @@ Class TcloseButton
     Protected Overrides Sub OnMouseUp(e As MouseEventArgs)
         State = MouseStates.Over
         Invalidate()
-        ' Click is raised on any left-button release, wherever the pointer is, and handlers
-        ' receive Nothing as their EventArgs.
-        If e.Button = MouseButtons.Left Then
+        ' Click is raised on a left-button release inside the button, and handlers receive
+        ' Nothing as their EventArgs.
+        If e.Button = MouseButtons.Left AndAlso ClientRectangle.Contains(e.Location) Then
             MyBase.OnClick(Nothing)
         End If
         MyBase.OnMouseUp(e)
+    End Sub
+
+    ''' <summary>
+    ''' Left empty so the base control raises no Click of its own; Click comes only from OnMouseUp.
+    ''' </summary>
+    Protected Overrides Sub OnClick(e As EventArgs)
     End Sub
 
     Private Image_ As Image
@@ -74,6 +80,7 @@ Class TcloseButton
                 Case MouseStates.Over
 
                     Grad = New LinearGradientBrush(GradRect, Color.FromArgb(0, 191, 255), gradient2, 90S)
+                    e.Graphics.FillRectangle(Grad, GradRect)
 
                 Case Else
                     Grad = New LinearGradientBrush(GradRect, gradient2, gradient1, 90S)
@@ -102,7 +109,7 @@ Class THScrollBar
     End Sub
 
     Private MiniVal_ As Integer
-    Private _Maximum As Integer
+    Private _Maximum As Integer = 100
     Public Property Maximum() As Integer
         Get
             Return Me._Maximum
@@ -145,12 +152,12 @@ Class THScrollBar
         Set(ByVal value1 As Integer)
 
             ' Setting the current value returns without repainting or raising ValueChanged.
-            ' Negative input clamps to 0 rather than to Minimum.
+            ' Input below Minimum clamps to Minimum.
             Select Case value1
                 Case Me._Value
                     Exit Property
-                Case Is < 0
-                    Me._Value = 0
+                Case Is < MiniVal_
+                    Me._Value = MiniVal_
                 Case Is > Me._Maximum
                     Me._Value = Me._Maximum
                 Case Else
@@ -192,8 +199,8 @@ Class THScrollBar
 
         Dim tR As New Rectangle(e.Location.X, e.Location.Y, 1, 1)
         Dim sR As New Rectangle(10, 10, Width - 21, Height - 21)
-        ' The thumb is centred on the point Value / Maximum along the track. This needs a positive
-        ' Maximum; with 0, the division has no finite result and CInt throws.
+        ' The thumb is centred on the point Value / Maximum along the track; Maximum is always
+        ' positive (100 until it is set), so the division is finite.
         Dim tB As New Rectangle(New Point(sR.X + CInt(sR.Width * (Value / Maximum)) - CInt(Track.Width / 2), 0), New Size(Track.Width, Height))
 
         If tB.IntersectsWith(tR) Then
@@ -319,6 +326,7 @@ Partial Public Class TScrollBarX
 #End Region
 
     Protected Overrides Sub OnSizeChanged(ByVal e As EventArgs)
+        MyBase.OnSizeChanged(e)
         InvalidateLayout()
     End Sub
 
@@ -459,19 +467,19 @@ Class Theme
 
         InnerTexture = Draw.NoiseBrush(New Color() {Color.FromArgb(45, 41, 37), Color.FromArgb(47, 43, 39), Color.FromArgb(43, 39, 35)})
         TabBGTexture = Draw.NoiseBrush(New Color() {Color.FromArgb(55, 51, 48), Color.FromArgb(57, 53, 50), Color.FromArgb(53, 49, 46)})
+        ' "About" is only the default title: the text a form gives it is kept.
+        Text = "About"
 
     End Sub
     Protected Overrides Sub OnHandleCreated(e As EventArgs)
 
-        ' Fills the parent and goes to the back so that other controls draw on top. Text is reset
-        ' to "About" every time the handle is created.
+        ' Fills the parent and goes to the back so that other controls draw on top.
         Dock = DockStyle.Fill
         SetStyle(ControlStyles.AllPaintingInWmPaint Or ControlStyles.ResizeRedraw Or _
         ControlStyles.OptimizedDoubleBuffer Or ControlStyles.UserPaint _
         Or ControlStyles.SupportsTransparentBackColor, True)
         DoubleBuffered = True
         Font = New Font("Segoe UI", 10)
-        Text = "About"
 
         SendToBack()
         BackColor = Color.FromArgb(40, 40, 40)
@@ -547,12 +555,22 @@ Class LabelX
     Protected Overrides Sub OnMouseUp(e As MouseEventArgs)
         State = MouseStates.Over
         Invalidate()
-        If e.Button = MouseButtons.Left Then
-            ' Click is raised on any left-button release, and handlers receive Nothing as their
-            ' EventArgs.
+        If e.Button = MouseButtons.Left AndAlso ClientRectangle.Contains(e.Location) Then
+            ' Click is raised on a left-button release inside the label, and handlers receive
+            ' Nothing as their EventArgs. A link label starts its link there; blank or whitespace
+            ' links are skipped.
             MyBase.OnClick(Nothing)
+            If IsLink_ AndAlso Not String.IsNullOrWhiteSpace(Link_) Then
+                Diagnostics.Process.Start(Link_)
+            End If
         End If
         MyBase.OnMouseUp(e)
+    End Sub
+
+    ''' <summary>
+    ''' Left empty so the base control raises no Click of its own; Click comes only from OnMouseUp.
+    ''' </summary>
+    Protected Overrides Sub OnClick(e As EventArgs)
     End Sub
 
     Private Link_ As String
@@ -578,6 +596,8 @@ Class LabelX
     Private TabBGTexture As TextureBrush
     Sub New()
         TabBGTexture = Draw.NoiseBrush(New Color() {Color.FromArgb(55, 51, 48), Color.FromArgb(57, 53, 50), Color.FromArgb(53, 49, 46)})
+        ' "About Description" is only the default text: the text a form gives it is kept.
+        Text = "About Description"
     End Sub
 
 
@@ -585,12 +605,10 @@ Class LabelX
         SetStyle(ControlStyles.AllPaintingInWmPaint Or ControlStyles.ResizeRedraw Or ControlStyles.OptimizedDoubleBuffer _
                  Or ControlStyles.UserPaint Or ControlStyles.SupportsTransparentBackColor, True)
         DoubleBuffered = True
-        ' This requires a parent when the handle is created. Text is reset to "About Description"
-        ' each time.
+        ' This requires a parent when the handle is created.
         BackColor = Parent.BackColor
         ForeColor = Color.White
         Font = New Font("Segoe UI", 9)
-        Text = "About Description"
         MyBase.OnHandleCreated(e)
     End Sub
 
@@ -607,27 +625,22 @@ Class LabelX
             Select Case IsLink_
 
                 Case False
-                    .DrawString(Text, Font, Brushes.White, New Rectangle(0, 0, Width - 21, Text.Length + 5))
+                    .DrawString(Text, Font, Brushes.White, New Rectangle(0, 0, Width - 21, Height))
 
                 Case True
 
                     Select Case State
 
                         Case MouseStates.None
-                            .DrawString(Text, Font, Brush, New Rectangle(0, 0, Width - 21, Text.Length + 7))
+                            .DrawString(Text, Font, Brush, New Rectangle(0, 0, Width - 21, Height))
 
                         Case MouseStates.Over
                             Me.Cursor = Cursors.Hand
-                            .DrawString(Text, Font, Brushes.Red, New Rectangle(0, 0, Width - 21, Text.Length))
+                            .DrawString(Text, Font, Brushes.Red, New Rectangle(0, 0, Width - 21, Height))
 
                         Case MouseStates.Down
                             Me.Cursor = Cursors.Hand
-                            .DrawString(Text, Font, Brushes.Red, New Rectangle(0, 0, Width - 21, Text.Length))
-                            ' The link is started from the paint pass while State is Down. Blank
-                            ' or whitespace links are skipped.
-                            If Not String.IsNullOrWhiteSpace(Link_) Then
-                                Diagnostics.Process.Start(Link_)
-                            End If
+                            .DrawString(Text, Font, Brushes.Red, New Rectangle(0, 0, Width - 21, Height))
                     End Select
 
             End Select
