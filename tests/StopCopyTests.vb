@@ -269,6 +269,26 @@ Public Class StopCopyTests
     End Sub
 
     <Fact>
+    Public Sub The_watermark_slider_redraws_a_missing_preview_at_the_custom_size()
+        form.LoadPdfToStop(MakePdf("two.pdf", 2))
+        Dim mark As String = Path.Combine(Dir, "mark.png")
+        Using picture As New Drawing.Bitmap(40, 20)
+            picture.Save(mark, Drawing.Imaging.ImageFormat.Png)
+        End Using
+        Using dialog As New watermarkForm
+            dialog.Show()
+            dialog.Txtimage.Text = mark
+            dialog.CustomWaterMakr.Checked = True
+            dialog.CustomPicWidth.Value = 120
+            dialog.CustomPicHeight.Value = 80
+            form.PicWatermark.Image = Nothing
+            GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(dialog.ThScrollBar1, {EventArgs.Empty})
+            Assert.NotNull(form.PicWatermark.Image)
+            Assert.Equal(New Drawing.Size(120, 80), form.PicWatermark.Size)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub The_opacity_slider_draws_its_thumb_at_Value_and_dragging_it_keeps_Value_in_range()
         Using slider As New THScrollBar With {.Size = New Drawing.Size(243, 24), .Maximum = 100, .Value = 50}
             Using picture As New Drawing.Bitmap(243, 24)

@@ -114,8 +114,9 @@ Public Class WaterMarkFormToMerge
         ' The opacity is read again here, so the current scroll position is used even without a
         ' scroll click.
         v_ = Me.ThScrollBar1.Value / 100
-        Dim bt As New Bitmap(Me.TxtwatermarkPath.Text)
-        Form1.WaterMarkFor_merge = STP.ChangeOpacity(bt, Convert.ToSingle(v_))
+        Using bt As New Bitmap(Me.TxtwatermarkPath.Text)
+            Form1.WaterMarkFor_merge = STP.ChangeOpacity(bt, Convert.ToSingle(v_))
+        End Using
         Form1.DockImage = Me.FillwatermarkX.CheckBoolean
 
         Form1.XpointLocation_ = Me.TComboBoxXx.SelectedIndex

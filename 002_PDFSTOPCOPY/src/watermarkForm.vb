@@ -44,7 +44,7 @@ Public Class watermarkForm
                     ' Worked number: a custom height of 200 becomes 200 * 100 / 60.85 ≈ 328.7.
                     ImageHeight = ImageHeight * 100 / 60.85
                     ImageWidth = ImageWidth * 100 / 73.5
-                    .PicWatermark.Size = CustomSize
+                    .PicWatermark.Size = New Size(CustomPicWidth.Value, CustomPicHeight.Value)
                     .PicWatermark.SizeMode = PictureBoxSizeMode.StretchImage
                     .PicWatermark.Location = WaterMarklocation(TComboBox221.SelectedIndex)
                 ElseIf AutoSizewatermark.Checked Then
@@ -66,12 +66,15 @@ Public Class watermarkForm
                     .PicWatermark.SizeMode = PictureBoxSizeMode.AutoSize
                     .PicWatermark.Dock = DockStyle.Fill
                     ' The bitmap is rescaled to the page picture's size, so the preview covers the
-                    ' whole page.
-                    ImageCustom = New Bitmap(ImageCustom, .Pic_Page.Width, .Pic_Page.Height)
+                    ' whole page; the one read from the file is released.
+                    Dim Loaded As Bitmap = ImageCustom
+                    ImageCustom = New Bitmap(Loaded, .Pic_Page.Width, .Pic_Page.Height)
+                    Loaded.Dispose()
                 End If
                 .PicWatermark.Visible = True
                 .PicWatermark.Parent = .Pic_Page
                 .PicWatermark.Image = STP.ChangeOpacity(ImageCustom, Opacity)
+                ImageCustom.Dispose()
 
                 ' Set again after the image and parent are assigned, so the position uses the
                 ' box's final size.
@@ -94,21 +97,22 @@ Public Class watermarkForm
                         Return False
                     Else
                         img = Bitmap.FromFile(imgpath)
-                        If img.Width > 400 OrElse img.Height > 400 Then Return False
+                        If img.Width > 400 OrElse img.Height > 400 Then img.Dispose() : Return False
                     End If
                 Else
                     img = Bitmap.FromFile(imgpath)
-                    If img.Width > 400 OrElse img.Height > 400 Then Return False
+                    If img.Width > 400 OrElse img.Height > 400 Then img.Dispose() : Return False
                 End If
             Else
                 img = Bitmap.FromFile(imgpath)
-                If img.Width > 400 OrElse img.Height > 400 Then Return False
+                If img.Width > 400 OrElse img.Height > 400 Then img.Dispose() : Return False
             End If
         Else
             img = Bitmap.FromFile(imgpath)
-            If img.Width > 400 OrElse img.Height > 400 Then Return False
+            If img.Width > 400 OrElse img.Height > 400 Then img.Dispose() : Return False
         End If
 
+        img.Dispose()
         Return True
     End Function
     Private Sub BtnSelectimg_Click(sender As Object, e As EventArgs) Handles BtnSelectimg.Click
@@ -264,8 +268,9 @@ Public Class watermarkForm
         If Not File.Exists(Txtimage.Text) Then Exit Sub
 
         With Form1
-            ' The old preview bitmap is released before a new one is made.
-            .PicWatermark.Image.Dispose()
+            ' The old preview bitmap, if there is one, is released before a new one is made.
+            If .PicWatermark.Image IsNot Nothing Then .PicWatermark.Image.Dispose()
+            .PicWatermark.Image = Nothing
             ' Reset to the size captured on Load before redrawing.
             .PicWatermark.Size = CustomSize
             v_ = ThScrollBar1.Value / 100
