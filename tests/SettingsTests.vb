@@ -99,10 +99,14 @@ Public Class SettingsTests
             Using form As Form1 = Started()
                 Assert.Equal({"FormDisplayPassword: "}, CloseDialogs(Sub() form.TButton5.PerformClick()))
             End Using
+            Dim search As Form
             Using passwords As New FormDisplayPassword
                 passwords.Show()
                 Assert.Equal({"/tmp/out.pdf", "Owner password : own3r", "User password : us3r"}, passwords.RichTxt_.Lines.Take(3).ToArray())
+                CloseDialogs(Sub() passwords.BtnSearch.PerformClick())
+                search = passwords.frm
             End Using
+            Assert.True(search.IsDisposed)
         Finally
             File.Delete(StopCopyDLL.STP.PasswordsFile())
         End Try

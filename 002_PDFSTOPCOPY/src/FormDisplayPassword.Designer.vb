@@ -9,6 +9,9 @@ Partial Class FormDisplayPassword
             If disposing AndAlso components IsNot Nothing Then
                 components.Dispose()
             End If
+            ' The search dialog, built once in New, goes with this form, so no finalizer lays out
+            ' its owner later.
+            If disposing Then frm.Dispose()
         Finally
             MyBase.Dispose(disposing)
         End Try

@@ -73,13 +73,13 @@ Public Class FormDisplayPassword
 
         For Each line As String In RichTxt_.Lines()
 
-            ' i counts only lines containing lowercase "password", yet it indexes matches found
-            ' case-insensitively across the whole text.
+            ' i counts the lines containing lowercase "password", and indexes the matches of the
+            ' same lowercase word across the whole text.
             If line.Contains("password") Then
 
-                Dim matc As MatchCollection = Regex.Matches(RichTxt_.Text, "password", RegexOptions.IgnoreCase)
+                Dim matc As MatchCollection = Regex.Matches(RichTxt_.Text, "password")
 
-                ' The selection starts six characters before the i-th case-insensitive match in
+                ' The selection starts six characters before the i-th match in
                 ' the whole text. For example, a match at index 40 starts the red run at 34, and
                 ' the run covers the line's length plus one.
                 RichTxt_.SelectionStart = matc(i).Index - 6
@@ -108,6 +108,9 @@ Public Class FormDisplayPassword
         frm.Controls.Add(btnSearchX)
         frm.Controls.Add(btnCancel)
 
+        ' Handlers left by a dialog closed from its window are removed first, so each runs once.
+        RemoveHandler btnSearchX.Click, AddressOf btn_Click_
+        RemoveHandler btnCancel.Click, AddressOf Cancel_Click
         AddHandler btnSearchX.Click, AddressOf btn_Click_
         AddHandler btnCancel.Click, AddressOf Cancel_Click
 
@@ -153,12 +156,11 @@ Public Class FormDisplayPassword
 
         matchCount = 0
         Dim counter As Integer = 0
-        For Each line As String In lines
+        Do
             ' Regex.Escape makes the typed text match literally, so "." finds only a dot.
             Dim matc2 As MatchCollection = Regex.Matches(RichTxt_.Text, Regex.Escape(txt.Text), rgxOptions)
-            ' Each line pass colours the match with the same index as the line, so at most as many
-            ' matches as lines are highlighted. With 3 lines and 5 matches, the first 3 turn lime
-            ' and "Found : 5" is shown.
+            ' Each pass colours the match with the pass's index, until every match is lime. With 5
+            ' matches, 5 turn lime and "Found : 5" is shown.
             If counter < matc2.Count Then
                 RichTxt_.SelectionStart = matc2(counter).Index
                 RichTxt_.SelectionLength = txt.Text.Length
@@ -168,7 +170,7 @@ Public Class FormDisplayPassword
             End If
             counter = counter + 1
             matchCount = matc2.Count
-        Next line
+        Loop While counter < matchCount
 
         MsgBox("Found : " & matchCount, , "Search")
 
@@ -214,7 +216,7 @@ Public Class FormDisplayPassword
                     ' it shown.
                     RichTxt_.Clear()
                 Catch ex As Exception
-
+                    MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Err")
                 End Try
             End If
         End If
