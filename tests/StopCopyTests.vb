@@ -290,19 +290,18 @@ Public Class StopCopyTests
 
     <Fact>
     Public Sub The_opacity_slider_draws_its_thumb_at_Value_and_dragging_it_keeps_Value_in_range()
+        Dim flags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
         Using slider As New THScrollBar With {.Size = New Drawing.Size(243, 24), .Maximum = 100, .Value = 50}
             Using picture As New Drawing.Bitmap(243, 24)
                 slider.DrawToBitmap(picture, New Drawing.Rectangle(0, 0, 243, 24))
                 Assert.Equal(Drawing.Color.FromArgb(0, 191, 255).ToArgb(), picture.GetPixel(20, 12).ToArgb())
                 Assert.NotEqual(Drawing.Color.FromArgb(0, 191, 255).ToArgb(), picture.GetPixel(200, 12).ToArgb())
             End Using
-            Dim flags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
             GetType(THScrollBar).GetMethod("OnMouseDown", flags).Invoke(slider, {New MouseEventArgs(MouseButtons.Left, 1, 121, 12, 0)})
             GetType(THScrollBar).GetMethod("OnMouseMove", flags).Invoke(slider, {New MouseEventArgs(MouseButtons.Left, 0, 180, 12, 0)})
             Assert.Equal(77, slider.Value)
         End Using
         Using slider As New THScrollBar With {.Size = New Drawing.Size(243, 24)}
-            Dim flags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
             GetType(THScrollBar).GetMethod("OnMouseDown", flags).Invoke(slider, {New MouseEventArgs(MouseButtons.Left, 1, 10, 12, 0)})
             slider.Minimum = 10
             slider.DrawToBitmap(New Drawing.Bitmap(243, 24), New Drawing.Rectangle(0, 0, 243, 24))
