@@ -123,7 +123,7 @@ Public Class TButton : Inherits Control
     End Sub
 
     Protected Overrides Sub OnPaint(ByVal e As System.Windows.Forms.PaintEventArgs)
-        Dim c, c2 As Color, g As System.Drawing.Drawing2D.LinearGradientBrush, r As Rectangle
+        Dim g As System.Drawing.Drawing2D.LinearGradientBrush, r As Rectangle
         Dim color1, color2 As Color
         color1 = Color.FromArgb(61, 61, 61)
         color2 = Color.FromArgb(49, 49, 49)
@@ -187,7 +187,6 @@ Public Class TButton : Inherits Control
         '****Text
         '************
 
-        Dim grr As StringFormat
         If IsNothing(_Image) Then
             e.Graphics.DrawString(Text, Font, TextClr, New Rectangle(3, 2, Width - 7, Height - 5), New StringFormat With {.Alignment = StringAlignment.Center, .LineAlignment = StringAlignment.Center, .Trimming = StringTrimming.EllipsisCharacter})
         Else
@@ -426,9 +425,9 @@ Class TcheckedListBox
 
             ' re-calling base methos
 
-            Dim shoppingch As New DrawItemEventArgs(e.Graphics, e.Font, e.Bounds, e.Index, e.State, fClr, e.BackColor)
+            Dim recoloured As New DrawItemEventArgs(e.Graphics, e.Font, e.Bounds, e.Index, e.State, fClr, e.BackColor)
 
-            MyBase.OnDrawItem(shoppingch)
+            MyBase.OnDrawItem(recoloured)
 
 
         Catch ex As Exception

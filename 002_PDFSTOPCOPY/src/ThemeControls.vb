@@ -403,11 +403,9 @@ Partial Public Class TScrollBarX
 
     Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
         With e.Graphics
-            With e.Graphics
-                .TextRenderingHint = Drawing.Text.TextRenderingHint.ClearTypeGridFit
-                .SmoothingMode = Drawing2D.SmoothingMode.HighQuality
-                .PixelOffsetMode = Drawing2D.PixelOffsetMode.HighQuality
-            End With
+            .TextRenderingHint = Drawing.Text.TextRenderingHint.ClearTypeGridFit
+            .SmoothingMode = Drawing2D.SmoothingMode.HighQuality
+            .PixelOffsetMode = Drawing2D.PixelOffsetMode.HighQuality
 
             .Clear(Color.FromArgb(47, 47, 47))
             Dim GradRect As New Rectangle(60, 60, Me.Width - 21, Me.Height - 21)
@@ -423,9 +421,7 @@ Partial Public Class TScrollBarX
             .DrawRectangle(New Pen(Color.FromArgb(55, 55, 55)), 0, 0, Width - 1, Height - 1)
             .DrawRectangle(New Pen(Color.FromArgb(35, 35, 35)), 1, 1, Width - 3, Height - 3)
 
-            With e.Graphics
-                .InterpolationMode = Drawing2D.InterpolationMode.HighQualityBicubic
-            End With
+            .InterpolationMode = Drawing2D.InterpolationMode.HighQualityBicubic
         End With
     End Sub
 End Class
@@ -497,15 +493,12 @@ Class Theme
 
     Protected Overrides Sub OnPaint(e As System.Windows.Forms.PaintEventArgs)
         MyBase.OnPaint(e)
-        MyBase.OnPaint(e)
         With e.Graphics
             .Clear(Color.FromArgb(40, 40, 40))
 
             Dim GradRect As New Rectangle(0, 0, Width, Height)
             Dim GradBrush As New LinearGradientBrush(GradRect, Color.FromArgb(25, 25, 25), Color.FromArgb(35, 35, 35), 90S)
             .FillRectangle(GradBrush, GradRect)
-
-            Dim Hatch As New HatchBrush(HatchStyle.Percent10, Color.FromArgb(25, 25, 25), Color.FromArgb(35, 35, 35))
 
             ' Inner panel: inset 11 pixels on the left, 25 on top and about 12 on the right and
             ' bottom. The top 26 pixels hold the centred title.
@@ -618,7 +611,6 @@ Class LabelX
             .Clear(Color.FromArgb(40, 40, 40))
             Dim GradientColor As Color = Color.FromArgb(0, 191, 255)
             Dim GradRect As New Rectangle(0, 0, Width, Height)
-            Dim GradBrush As New LinearGradientBrush(GradRect, Color.FromArgb(25, 25, 25), Color.FromArgb(35, 35, 35), 90S)
             .FillRectangle(TabBGTexture, GradRect)
 
             Dim Brush As New SolidBrush(GradientColor)
@@ -677,7 +669,7 @@ Class ProgressBarX
             ' The fill width is Value / Maximum of the inner rectangle, which is inset 3 pixels
             ' per side. Example: Width 206 gives an inner width of 200, and Value 25 of 100 gives
             ' 50.
-            Dim clip As New Rectangle(rec.X, rec.Y, CInt(Math.Round(CDbl(CSng(MyBase.Value) / CSng(MyBase.Maximum) * rec.Width))), rec.Height)
+            Dim clip As New Rectangle(rec.X, rec.Y, CInt(Math.Round(CSng(MyBase.Value) / CSng(MyBase.Maximum) * rec.Width)), rec.Height)
             g.FillRectangle(sb, clip)
             ' Value is printed with " %", so the text is a true percentage only when Maximum is
             ' 100.
