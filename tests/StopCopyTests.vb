@@ -278,7 +278,7 @@ Public Class StopCopyTests
         Using dialog As New watermarkForm
             dialog.Show()
             dialog.Txtimage.Text = mark
-            dialog.CustomWaterMakr.Checked = True
+            dialog.CustomWatermark.Checked = True
             dialog.CustomPicWidth.Value = 120
             dialog.CustomPicHeight.Value = 80
             form.PicWatermark.Image = Nothing

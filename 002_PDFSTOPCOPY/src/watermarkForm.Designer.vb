@@ -39,7 +39,7 @@ Partial Class watermarkForm
         Me.Label1 = New System.Windows.Forms.Label()
         Me.AutoSizewatermark = New PDF_STOP_COPY.TRadioButton()
         Me.Fillwatermark = New PDF_STOP_COPY.TRadioButton()
-        Me.CustomWaterMakr = New PDF_STOP_COPY.TRadioButton()
+        Me.CustomWatermark = New PDF_STOP_COPY.TRadioButton()
         Me.ThScrollBar1 = New PDF_STOP_COPY.THScrollBar()
         Me.Label3 = New System.Windows.Forms.Label()
         Me.Txtpages = New PDF_STOP_COPY.TTextBox()
@@ -69,7 +69,7 @@ Partial Class watermarkForm
         Me.TGroupBox1.Controls.Add(Me.Label1)
         Me.TGroupBox1.Controls.Add(Me.AutoSizewatermark)
         Me.TGroupBox1.Controls.Add(Me.Fillwatermark)
-        Me.TGroupBox1.Controls.Add(Me.CustomWaterMakr)
+        Me.TGroupBox1.Controls.Add(Me.CustomWatermark)
         Me.TGroupBox1.Controls.Add(Me.ThScrollBar1)
         Me.TGroupBox1.Controls.Add(Me.Label3)
         Me.TGroupBox1.Controls.Add(Me.Txtpages)
@@ -269,17 +269,17 @@ Partial Class watermarkForm
         Me.Fillwatermark.TabIndex = 18
         Me.Fillwatermark.Text = "Fill in the page"
         '
-        'CustomWaterMakr
+        'CustomWatermark
         '
-        Me.CustomWaterMakr.BackColor = System.Drawing.Color.Transparent
-        Me.CustomWaterMakr.Checked = False
-        Me.CustomWaterMakr.Font = New System.Drawing.Font("Segoe UI", 9.0!)
-        Me.CustomWaterMakr.ForeColor = System.Drawing.Color.White
-        Me.CustomWaterMakr.Location = New System.Drawing.Point(11, 109)
-        Me.CustomWaterMakr.Name = "CustomWaterMakr"
-        Me.CustomWaterMakr.Size = New System.Drawing.Size(99, 21)
-        Me.CustomWaterMakr.TabIndex = 17
-        Me.CustomWaterMakr.Text = "Custom Size :"
+        Me.CustomWatermark.BackColor = System.Drawing.Color.Transparent
+        Me.CustomWatermark.Checked = False
+        Me.CustomWatermark.Font = New System.Drawing.Font("Segoe UI", 9.0!)
+        Me.CustomWatermark.ForeColor = System.Drawing.Color.White
+        Me.CustomWatermark.Location = New System.Drawing.Point(11, 109)
+        Me.CustomWatermark.Name = "CustomWatermark"
+        Me.CustomWatermark.Size = New System.Drawing.Size(99, 21)
+        Me.CustomWatermark.TabIndex = 17
+        Me.CustomWatermark.Text = "Custom Size :"
         '
         'ThScrollBar1
         '
@@ -424,7 +424,7 @@ Partial Class watermarkForm
     Friend WithEvents Label2 As Label
     Friend WithEvents Label3 As Label
     Friend WithEvents ThScrollBar1 As THScrollBar
-    Friend WithEvents CustomWaterMakr As TRadioButton
+    Friend WithEvents CustomWatermark As TRadioButton
     Friend WithEvents Fillwatermark As TRadioButton
     Friend WithEvents AutoSizewatermark As TRadioButton
     Friend WithEvents Label1 As Label

@@ -15,7 +15,7 @@ Public Class watermarkForm
         InitializeComponent()
         ' These two handlers are attached here, not with Handles. Adding Handles as well would run
         ' them twice per change.
-        AddHandler CustomWaterMakr.CheckedChanged, AddressOf LowWaterMakr_CheckedChanged
+        AddHandler CustomWatermark.CheckedChanged, AddressOf CustomWatermark_CheckedChanged
         AddHandler Fillwatermark.CheckedChanged, AddressOf Fillwatermark_CheckedChanged
     End Sub
 
@@ -23,9 +23,9 @@ Public Class watermarkForm
     ''' Opacity is the scroll bar value divided by 100, so it runs from 0 to 1; a value of 50 gives
     ''' 0.5. Nothing is drawn unless both the image file and the PDF file exist.
     ''' </summary>
-    Private Sub DrawWtareMark(ByVal Opacity As Single)
+    Private Sub DrawWatermark(ByVal Opacity As Single)
         If Not File.Exists(Txtimage.Text) Then Exit Sub
-        Dim pdff As New StopCopy.Pdf_Settings
+        Dim pdfSettings As New StopCopy.Pdf_Settings
 
         Dim pdfPageSize As iTextSharp.text.Rectangle
         Dim ImageWidth As Single
@@ -34,9 +34,9 @@ Public Class watermarkForm
         With Form1
             If File.Exists(.TxtPDF_ToStop.Text) Then
 
-                pdfPageSize = pdff.Getpdfpagesize(.TxtPDF_ToStop.Text, .ListOfPageToProtect.SelectedItem, .TxtNeededPassword.Text)
+                pdfPageSize = pdfSettings.Getpdfpagesize(.TxtPDF_ToStop.Text, .ListOfPageToProtect.SelectedItem, .TxtNeededPassword.Text)
                 ImageCustom = Bitmap.FromFile(Txtimage.Text)
-                If CustomWaterMakr.Checked Then
+                If CustomWatermark.Checked Then
                     .PicWatermark.Dock = DockStyle.None
                     ImageHeight = Convert.ToSingle(CustomPicHeight.Value)
                     ImageWidth = Convert.ToSingle(CustomPicWidth.Value)
@@ -125,17 +125,13 @@ Public Class watermarkForm
             If .ShowDialog = DialogResult.OK Then
                 ' Checked before Txtimage is set, so a rejected file never reaches the preview.
                 If Not Checkvalidimage(.FileName) Then
-                    Dim MyTitle As String = "Err"
-                    Dim MyMessage As String = "invalid image parameters size." & vbCrLf & "Maximum Size : 400*400"
-                    Dim X As Integer = MsgBox(MyMessage, MsgBoxStyle.Exclamation, MyTitle)
+                    MsgBox("invalid image parameters size." & vbCrLf & "Maximum Size : 400*400", MsgBoxStyle.Exclamation, "Err")
                     Exit Sub
                 End If
 
                 Txtimage.Text = .FileName
                 If Not File.Exists(Txtimage.Text) Then Exit Sub
-                v_ = ThScrollBar1.Value / 100
-
-                DrawWtareMark(Convert.ToSingle(v_))
+                DrawWatermark(ThScrollBar1.Value / 100)
             End If
         End With
     End Sub
@@ -172,8 +168,7 @@ Public Class watermarkForm
                 ' Index 1 is top-left. Setting it raises SelectedIndexChanged, which records
                 ' XpointLocation before the draw.
                 TComboBox221.SelectedIndex = 1
-                v_ = ThScrollBar1.Value / 100
-                DrawWtareMark(Convert.ToSingle(v_))
+                DrawWatermark(ThScrollBar1.Value / 100)
             End If
 
             StartPosition = FormStartPosition.CenterParent
@@ -196,7 +191,7 @@ Public Class watermarkForm
     ''' <summary>
     ''' Removes the watermark completely: preview image, page list, flag and path.
     ''' </summary>
-    Private Sub BtnExit_clic(sender As Object, e As EventArgs) Handles BtnExit.Click
+    Private Sub BtnExit_Click(sender As Object, e As EventArgs) Handles BtnExit.Click
         With Form1
             .PicWatermark.Image = Nothing
             Form1.ListOfpageWatermark.Clear()
@@ -209,22 +204,20 @@ Public Class watermarkForm
     Private Sub BtnAddwaterMark_Click(sender As Object, e As EventArgs) Handles BtnAddwaterMark.Click
         With Form1
             If .PicWatermark.Image Is Nothing Then
-                Dim MyTitle As String = "Info"
-                Dim MyMessage As String = "Please select watermark picture"
-                Dim X As Integer = MsgBox(MyMessage, MsgBoxStyle.Exclamation, MyTitle)
+                MsgBox("Please select watermark picture", MsgBoxStyle.Exclamation, "Info")
                 Exit Sub
             Else
                 Form1.ListOfpageWatermark.Clear()
 
-                Dim startCognter As Integer = 0
+                Dim commaCount As Integer = 0
                 Dim charNeeded As Char = ","
                 Dim arraySplit() As String
                 ' Counts the commas, so the loop visits every piece of the split. For example,
                 ' "1,3,5" has 2 commas and 3 pieces.
-                startCognter = (From c As Char In Txtpages.Text Where Convert.ToString(c) = "," Select c).Count
+                commaCount = (From c As Char In Txtpages.Text Where Convert.ToString(c) = "," Select c).Count
 
                 If .PageCount > 0 Then
-                    For i As Integer = 0 To startCognter
+                    For i As Integer = 0 To commaCount
                         arraySplit = Txtpages.Text.Split(charNeeded)
                         ' Non-numeric pieces and numbers above PageCount are dropped. IsNumeric
                         ' accepts decimals, which CInt rounds to even, so "2.5" becomes 2.
@@ -261,8 +254,6 @@ Public Class watermarkForm
         Close()
     End Sub
 
-    Dim v_ As Decimal
-
     Private Sub ThScrollBar1_Click(sender As Object, e As EventArgs) Handles ThScrollBar1.Click
         If String.IsNullOrWhiteSpace(Txtimage.Text) Then Exit Sub
         If Not File.Exists(Txtimage.Text) Then Exit Sub
@@ -273,8 +264,7 @@ Public Class watermarkForm
             .PicWatermark.Image = Nothing
             ' Reset to the size captured on Load before redrawing.
             .PicWatermark.Size = CustomSize
-            v_ = ThScrollBar1.Value / 100
-            DrawWtareMark(Convert.ToSingle(v_))
+            DrawWatermark(ThScrollBar1.Value / 100)
         End With
 
     End Sub
@@ -283,15 +273,13 @@ Public Class watermarkForm
     ''' </summary>
     Private Sub AutoSizewatermark_CheckedChanged() Handles AutoSizewatermark.CheckedChanged
         Form1.PicWatermark.Size = New Drawing.Size(75, 33)
-        v_ = ThScrollBar1.Value / 100
-        DrawWtareMark(Convert.ToSingle(v_))
+        DrawWatermark(ThScrollBar1.Value / 100)
     End Sub
-    Private Sub LowWaterMakr_CheckedChanged()
-        v_ = ThScrollBar1.Value / 100
-        DrawWtareMark(Convert.ToSingle(v_))
+    Private Sub CustomWatermark_CheckedChanged()
+        DrawWatermark(ThScrollBar1.Value / 100)
     End Sub
     Private Sub Fillwatermark_CheckedChanged()
-        LowWaterMakr_CheckedChanged()
+        CustomWatermark_CheckedChanged()
     End Sub
     Private Sub CustomPicWidth_ValueChanged(sender As Object, e As EventArgs) Handles CustomPicWidth.ValueChanged
         With Form1
@@ -313,15 +301,15 @@ Public Class watermarkForm
         If TComboBox221.ExcludedList.Contains(TComboBox221.SelectedIndex) Then
             TComboBox221.SelectedIndex += 1
         End If
-        Dim _Xposion As String = CType(TComboBox221.SelectedItem, String)
+        Dim itemText As String = TComboBox221.SelectedItem
         Select Case TComboBox221.SelectedIndex
             Case 1 To 3
-                LabelLocation.Text = "{TOP} - {" & _Xposion & "}"
+                LabelLocation.Text = "{TOP} - {" & itemText & "}"
             Case 5 To 7
-                LabelLocation.Text = "{Middle} - {" & _Xposion & "}"
+                LabelLocation.Text = "{Middle} - {" & itemText & "}"
             ' Covers indexes 9 to 11. Indexes 0, 4 and 8 leave the label unchanged.
             Case Is > 8
-                LabelLocation.Text = "{Bottom} - {" & _Xposion & "}"
+                LabelLocation.Text = "{Bottom} - {" & itemText & "}"
         End Select
         Form1.PicWatermark.Location = WaterMarklocation(TComboBox221.SelectedIndex)
         Form1.XpointLocation = TComboBox221.SelectedIndex
@@ -334,9 +322,6 @@ Public Class watermarkForm
     ''' coordinate.
     ''' </summary>
     Public Shared Function WaterMarklocation(ByVal index_ As Integer) As Point
-        Dim Point_W As Point
-        Dim Px As Single = 0
-        Dim Py As Single = 0
         With Form1
             Select Case index_
                 Case 1
@@ -358,7 +343,7 @@ Public Class watermarkForm
                 Case 11
                     Return New Point(.Pic_Page.Width - .PicWatermark.Width, .Pic_Page.Height - .PicWatermark.Height)
                 Case Else
-                    Return Point_W
+                    Return New Point(0, 0)
             End Select
         End With
     End Function
