@@ -1,31 +1,27 @@
 Imports System.IO
 Public Class WaterMarkFormToMerge
 
-    Dim v_ As Decimal
     Private Sub WaterMarkFormToMerge_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim diInfo As DirectoryInfo
-        Dim AllowedFileFiles() As String
+        Dim AllowedExtensions() As String
         Dim Files() As FileSystemInfo
         Try
 
             If Directory.Exists(Form1.watermarkDirectoty) AndAlso Form1.WaterMarkFor_merge Is Nothing Then
-                AllowedFileFiles = {".BMP", ".JPEG", ".PNG", ".JPG"}
+                AllowedExtensions = {".BMP", ".JPEG", ".PNG", ".JPG"}
                 diInfo = New IO.DirectoryInfo(Form1.watermarkDirectoty)
                 ' Only the newest entry by creation time is checked. If it is not an allowed
                 ' image, no path is filled in, even when older images exist.
                 Files = (From n As FileSystemInfo In diInfo.GetFileSystemInfos Order By n.CreationTime Descending).ToArray
                 ' Upper-casing the extension makes the match case-insensitive, so ".png" and
                 ' ".PNG" both pass.
-                If Files.Length > 0 AndAlso AllowedFileFiles.Contains(Files(0).Extension.ToUpper) Then
+                If Files.Length > 0 AndAlso AllowedExtensions.Contains(Files(0).Extension.ToUpper) Then
                     Me.TxtwatermarkPath.Text = Files(0).FullName
                 End If
             End If
 
             If Form1.WaterMarkFor_merge Is Nothing Then
                 Me.TComboBoxXx.SelectedIndex = 1
-                ' Opacity is the scroll value as a fraction: 50 gives 0.5, and the 0 to 100 range
-                ' gives 0 to 1.
-                v_ = Me.ThScrollBar1.Value / 100
             End If
 
 
@@ -40,18 +36,6 @@ Public Class WaterMarkFormToMerge
 
         End Try
     End Sub
-    Private Sub ThScrollBar1_Click(sender As Object, e As EventArgs) Handles ThScrollBar1.Click
-
-        If String.IsNullOrWhiteSpace(Me.TxtwatermarkPath.Text) Then
-            Return
-        End If
-        If Not IO.File.Exists(Me.TxtwatermarkPath.Text) Then
-            Return
-        End If
-
-        v_ = Me.ThScrollBar1.Value / 100
-
-    End Sub
     Private Sub BtnSelect_img_Click(sender As System.Object, e As System.EventArgs) Handles BtnSelect_img.Click
         Dim dlg As New OpenFileDialog With {.Filter = "Supported files |*.png;*.jpg;*.bmp"}
         With dlg
@@ -64,7 +48,6 @@ Public Class WaterMarkFormToMerge
                     Return
                 End If
                 Me.TxtwatermarkPath.Text = .FileName
-                v_ = Me.ThScrollBar1.Value / 100
             End If
         End With
     End Sub
@@ -111,11 +94,9 @@ Public Class WaterMarkFormToMerge
             End If
         End With
 
-        ' The opacity is read again here, so the current scroll position is used even without a
-        ' scroll click.
-        v_ = Me.ThScrollBar1.Value / 100
+        ' The opacity is the slider's value as a fraction: 50 gives 0.5.
         Using bt As New Bitmap(Me.TxtwatermarkPath.Text)
-            Form1.WaterMarkFor_merge = STP.ChangeOpacity(bt, Convert.ToSingle(v_))
+            Form1.WaterMarkFor_merge = STP.ChangeOpacity(bt, Me.ThScrollBar1.Value / 100)
         End Using
         Form1.DockImage = Me.FillwatermarkX.CheckBoolean
 
