@@ -69,7 +69,6 @@ Public Class FormDisplayPassword
         RichTxt_.ForeColor = Color.White
 
         Dim i As Integer = 0
-        Dim counter As Integer = 0
 
         For Each line As String In RichTxt_.Lines()
 
@@ -77,12 +76,12 @@ Public Class FormDisplayPassword
             ' same lowercase word across the whole text.
             If line.Contains("password") Then
 
-                Dim matc As MatchCollection = Regex.Matches(RichTxt_.Text, "password")
+                Dim matches As MatchCollection = Regex.Matches(RichTxt_.Text, "password")
 
                 ' The selection starts six characters before the i-th match in
                 ' the whole text. For example, a match at index 40 starts the red run at 34, and
                 ' the run covers the line's length plus one.
-                RichTxt_.SelectionStart = matc(i).Index - 6
+                RichTxt_.SelectionStart = matches(i).Index - 6
                 RichTxt_.SelectionLength = line.Length + 1
                 RichTxt_.SelectionColor = Color.Red
                 RichTxt_.SelectionFont = New Font("Times New Roman", 9, FontStyle.Bold)
@@ -109,9 +108,9 @@ Public Class FormDisplayPassword
         frm.Controls.Add(btnCancel)
 
         ' Handlers left by a dialog closed from its window are removed first, so each runs once.
-        RemoveHandler btnSearchX.Click, AddressOf btn_Click_
+        RemoveHandler btnSearchX.Click, AddressOf Search_Click
         RemoveHandler btnCancel.Click, AddressOf Cancel_Click
-        AddHandler btnSearchX.Click, AddressOf btn_Click_
+        AddHandler btnSearchX.Click, AddressOf Search_Click
         AddHandler btnCancel.Click, AddressOf Cancel_Click
 
         frm.ShowDialog()
@@ -126,14 +125,13 @@ Public Class FormDisplayPassword
     ''' <remarks></remarks>
     Private Sub Cancel_Click(ByVal sender As Object, ByVal e As EventArgs)
         ' Removing the handler stops the next Search click from attaching a second copy.
-        RemoveHandler btnSearchX.Click, AddressOf btn_Click_
+        RemoveHandler btnSearchX.Click, AddressOf Search_Click
         frm.Close()
     End Sub
 
-    Private Sub btn_Click_(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub Search_Click(ByVal sender As Object, ByVal e As EventArgs)
 
         Dim matchCount As Integer
-        Dim lines As String() = RichTxt_.Lines()
 
         If IsNothing(txt.Text) = True Then
             Exit Sub
@@ -147,8 +145,7 @@ Public Class FormDisplayPassword
 
         Dim rgxOptions As RegexOptions = RegexOptions.IgnoreCase
 
-        Dim setValue As Boolean = CheckBoxx.CheckBoolean
-        If setValue = False Then
+        If CheckBoxx.CheckBoolean = False Then
             ' Replacing IgnoreCase with Compiled makes an unchecked "Ignore case" a case-sensitive
             ' search.
             rgxOptions = RegexOptions.Compiled
@@ -158,25 +155,25 @@ Public Class FormDisplayPassword
         Dim counter As Integer = 0
         Do
             ' Regex.Escape makes the typed text match literally, so "." finds only a dot.
-            Dim matc2 As MatchCollection = Regex.Matches(RichTxt_.Text, Regex.Escape(txt.Text), rgxOptions)
+            Dim matches As MatchCollection = Regex.Matches(RichTxt_.Text, Regex.Escape(txt.Text), rgxOptions)
             ' Each pass colours the match with the pass's index, until every match is lime. With 5
             ' matches, 5 turn lime and "Found : 5" is shown.
-            If counter < matc2.Count Then
-                RichTxt_.SelectionStart = matc2(counter).Index
+            If counter < matches.Count Then
+                RichTxt_.SelectionStart = matches(counter).Index
                 RichTxt_.SelectionLength = txt.Text.Length
                 RichTxt_.SelectionColor = Color.Lime
                 RichTxt_.ScrollToCaret()
                 RichTxt_.Select()
             End If
             counter = counter + 1
-            matchCount = matc2.Count
+            matchCount = matches.Count
         Loop While counter < matchCount
 
         MsgBox("Found : " & matchCount, , "Search")
 
         ' AddHandler runs on every Search click, so removing the handler here keeps the next
         ' search from firing twice.
-        RemoveHandler btnSearchX.Click, AddressOf btn_Click_
+        RemoveHandler btnSearchX.Click, AddressOf Search_Click
 
         frm.Close()
     End Sub
@@ -207,7 +204,7 @@ Public Class FormDisplayPassword
 
     Private Sub BtnClear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnClear.Click
         If (MessageBox.Show("Are you sure do you want to delete it?", "Clear", MessageBoxButtons.YesNo) = DialogResult.Yes) Then
-            Dim Dest As String = IO.Path.Combine(Application.StartupPath(), "PDFANTICOPY.dat")
+            Dim Dest As String = StopCopyDLL.STP.PasswordsFile()
             ' If the file is missing, nothing is deleted and the list stays.
             If IO.File.Exists(Dest) Then
                 Try
