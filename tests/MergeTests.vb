@@ -47,7 +47,7 @@ Public Class MergeTests
     ''' Starts the merge and pumps messages until it ends; the merged file.
     ''' </summary>
     Private Function Merge(Optional ByVal stopAtOnce As Boolean = False) As String
-        form.BtnStarMerge.PerformClick()
+        form.BtnStartMerge.PerformClick()
         If stopAtOnce Then form.BtnStopprocess_.PerformClick()
         Dim until As Date = Now.AddSeconds(30)
         Do While form.XVisualTabControl1.SetWaiting AndAlso Now < until
@@ -153,10 +153,10 @@ Public Class MergeTests
 
     <Fact>
     Public Sub Merge_without_rows_or_output_folder_says_so_and_a_file_that_fails_says_it_in_its_row()
-        Assert.Equal({"Error: Please check the files to merge."}, CloseDialogs(Sub() form.BtnStarMerge.PerformClick()))
+        Assert.Equal({"Error: Please check the files to merge."}, CloseDialogs(Sub() form.BtnStartMerge.PerformClick()))
         form.AddFileTo_merge(MakePdf("a.pdf", {100}), Nothing)
         form.Txt_Output_Directory_To_Merge.Text = ""
-        Assert.Equal({"Error: Please select the output folder."}, CloseDialogs(Sub() form.BtnStarMerge.PerformClick()))
+        Assert.Equal({"Error: Please select the output folder."}, CloseDialogs(Sub() form.BtnStartMerge.PerformClick()))
         form.Txt_Output_Directory_To_Merge.Text = Path.Combine(dir, "out")
         form.AddFileTo_merge(MakePdf("b.pdf", {200}), Nothing)
         File.Delete(Path.Combine(dir, "a.pdf"))
@@ -180,7 +180,7 @@ Public Class MergeTests
         form.AddFileTo_merge(MakePdf("a.pdf", {200, 200}), Nothing)
         form.Full_Merge.Checked = fullMerge
         Form1.WaterMarkFor_merge = New System.Drawing.Bitmap(50, 40)
-        form.SetWatermarkTo_Megre = True
+        form.SetWatermarkTo_Merge = True
         form.XpointLocation_ = 11
         form.DockImage = False
         Try
@@ -198,7 +198,7 @@ Public Class MergeTests
             form.Btnremovewatermark_.PerformClick()
         End Try
         Assert.Null(Form1.WaterMarkFor_merge)
-        Assert.False(form.SetWatermarkTo_Megre)
+        Assert.False(form.SetWatermarkTo_Merge)
     End Sub
 
     <Fact>

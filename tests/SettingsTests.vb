@@ -18,7 +18,7 @@ Public Class SettingsTests
         Try
             Using form As Form1 = Started()
                 Assert.Equal(PDF_STOP_COPY.My.Resources.Configuration, File.ReadAllText(Ini))
-                Assert.True(Directory.Exists(Form1.watermarkDirectoty))
+                Assert.True(Directory.Exists(Form1.watermarkDirectory))
                 Assert.True(Directory.Exists(form.txt_StOutputDirectory.Text))
                 Assert.Equal(form.txt_MergeOutputdirectory.Text, form.Txt_Output_Directory_To_Merge.Text)
                 Assert.True(Directory.Exists(form.Txt_Output_Directory_To_Merge.Text))

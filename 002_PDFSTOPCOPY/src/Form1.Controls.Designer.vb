@@ -27,10 +27,10 @@ Partial Class Form1
     Friend WithEvents BtnStopProcess As PDF_STOP_COPY.TButton
     Friend WithEvents BtnProtectPdf As PDF_STOP_COPY.TButton
     Friend WithEvents Label5 As System.Windows.Forms.Label
-    Friend WithEvents BtnStarMerge As PDF_STOP_COPY.TButton
+    Friend WithEvents BtnStartMerge As PDF_STOP_COPY.TButton
     Friend WithEvents BtnClearList As PDF_STOP_COPY.TButton
     Friend WithEvents BtnDeleteFile As PDF_STOP_COPY.TButton
-    Friend WithEvents BtnOutputDirctory_Tomerge As PDF_STOP_COPY.TButton
+    Friend WithEvents BtnOutputDirectory_Tomerge As PDF_STOP_COPY.TButton
     Friend WithEvents BtnSelectFileTomerge As PDF_STOP_COPY.TButton
     Friend WithEvents BtnSelectPdf_Directory As PDF_STOP_COPY.TButton
     Friend WithEvents Checkbox_Search_In_subfolders As PDF_STOP_COPY.TCheckbox

@@ -19,7 +19,7 @@ Partial Class Form1
         Me.ToolStripMenuItem5 = New System.Windows.Forms.ToolStripMenuItem()
         Me.AddWatermarkToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.RemoveWatermarkToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.StarMergeToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.StartMergeToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.CheckALLToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
         Me.UnckeckAllToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ListPagesMenu = New System.Windows.Forms.ContextMenuStrip(Me.components)
@@ -74,8 +74,8 @@ Partial Class Form1
         Me.Label8 = New System.Windows.Forms.Label()
         Me.Label7 = New System.Windows.Forms.Label()
         Me.Label6 = New System.Windows.Forms.Label()
-        Me.BtnStarMerge = New TButton()
-        Me.BtnOutputDirctory_Tomerge = New TButton()
+        Me.BtnStartMerge = New TButton()
+        Me.BtnOutputDirectory_Tomerge = New TButton()
         Me.BtnClearList = New TButton()
         Me.BtnDeleteFile = New TButton()
         Me.BtnSelectFileTomerge = New TButton()
@@ -155,7 +155,7 @@ Partial Class Form1
         'ListViewMenu
         '
         Me.ListViewMenu.BackColor = System.Drawing.Color.White
-        Me.ListViewMenu.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripMenuItem1, Me.ToolStripMenuItem2, Me.ToolStripMenuItem4, Me.ToolStripMenuItem3, Me.CustomPagesToolStripMenuItem, Me.ToolStripMenuItem5, Me.StarMergeToolStripMenuItem, Me.CheckALLToolStripMenuItem1, Me.UnckeckAllToolStripMenuItem})
+        Me.ListViewMenu.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripMenuItem1, Me.ToolStripMenuItem2, Me.ToolStripMenuItem4, Me.ToolStripMenuItem3, Me.CustomPagesToolStripMenuItem, Me.ToolStripMenuItem5, Me.StartMergeToolStripMenuItem, Me.CheckALLToolStripMenuItem1, Me.UnckeckAllToolStripMenuItem})
         Me.ListViewMenu.Name = "ListViewMenu"
         Me.ListViewMenu.Size = New System.Drawing.Size(137, 202)
         '
@@ -231,12 +231,12 @@ Partial Class Form1
         Me.RemoveWatermarkToolStripMenuItem.Size = New System.Drawing.Size(176, 22)
         Me.RemoveWatermarkToolStripMenuItem.Text = "Remove watermark"
         '
-        'StarMergeToolStripMenuItem
+        'StartMergeToolStripMenuItem
         '
-        Me.StarMergeToolStripMenuItem.Image = My.Resources.Resources.arrowGold
-        Me.StarMergeToolStripMenuItem.Name = "StarMergeToolStripMenuItem"
-        Me.StarMergeToolStripMenuItem.Size = New System.Drawing.Size(136, 22)
-        Me.StarMergeToolStripMenuItem.Text = "Start Merge"
+        Me.StartMergeToolStripMenuItem.Image = My.Resources.Resources.arrowGold
+        Me.StartMergeToolStripMenuItem.Name = "StartMergeToolStripMenuItem"
+        Me.StartMergeToolStripMenuItem.Size = New System.Drawing.Size(136, 22)
+        Me.StartMergeToolStripMenuItem.Text = "Start Merge"
         '
         'CheckALLToolStripMenuItem1
         '
@@ -722,8 +722,8 @@ Partial Class Form1
         Me.TabPage2.Controls.Add(Me.Label8)
         Me.TabPage2.Controls.Add(Me.Label7)
         Me.TabPage2.Controls.Add(Me.Label6)
-        Me.TabPage2.Controls.Add(Me.BtnStarMerge)
-        Me.TabPage2.Controls.Add(Me.BtnOutputDirctory_Tomerge)
+        Me.TabPage2.Controls.Add(Me.BtnStartMerge)
+        Me.TabPage2.Controls.Add(Me.BtnOutputDirectory_Tomerge)
         Me.TabPage2.Controls.Add(Me.BtnClearList)
         Me.TabPage2.Controls.Add(Me.BtnDeleteFile)
         Me.TabPage2.Controls.Add(Me.BtnSelectFileTomerge)
@@ -970,35 +970,35 @@ Partial Class Form1
         Me.Label6.TabIndex = 11
         Me.Label6.Text = "Select Directory :"
         '
-        'BtnStarMerge
+        'BtnStartMerge
         '
-        Me.BtnStarMerge.BackColor = System.Drawing.Color.Transparent
-        Me.BtnStarMerge.BottomColor = System.Drawing.Color.Brown
-        Me.BtnStarMerge.Font = New System.Drawing.Font("Segoe UI", 9!)
-        Me.BtnStarMerge.Image = Nothing
-        Me.BtnStarMerge.ImageAlignment = TButton.ImageAlignments.Left
-        Me.BtnStarMerge.ImageSize = New System.Drawing.Size(24, 24)
-        Me.BtnStarMerge.Location = New System.Drawing.Point(622, 437)
-        Me.BtnStarMerge.Name = "BtnStarMerge"
-        Me.BtnStarMerge.Size = New System.Drawing.Size(146, 39)
-        Me.BtnStarMerge.TabIndex = 10
-        Me.BtnStarMerge.Text = "Start Merge"
-        Me.BtnStarMerge.TopColor = System.Drawing.Color.Orange
+        Me.BtnStartMerge.BackColor = System.Drawing.Color.Transparent
+        Me.BtnStartMerge.BottomColor = System.Drawing.Color.Brown
+        Me.BtnStartMerge.Font = New System.Drawing.Font("Segoe UI", 9!)
+        Me.BtnStartMerge.Image = Nothing
+        Me.BtnStartMerge.ImageAlignment = TButton.ImageAlignments.Left
+        Me.BtnStartMerge.ImageSize = New System.Drawing.Size(24, 24)
+        Me.BtnStartMerge.Location = New System.Drawing.Point(622, 437)
+        Me.BtnStartMerge.Name = "BtnStartMerge"
+        Me.BtnStartMerge.Size = New System.Drawing.Size(146, 39)
+        Me.BtnStartMerge.TabIndex = 10
+        Me.BtnStartMerge.Text = "Start Merge"
+        Me.BtnStartMerge.TopColor = System.Drawing.Color.Orange
         '
-        'BtnOutputDirctory_Tomerge
+        'BtnOutputDirectory_Tomerge
         '
-        Me.BtnOutputDirctory_Tomerge.BackColor = System.Drawing.Color.Transparent
-        Me.BtnOutputDirctory_Tomerge.BottomColor = System.Drawing.Color.Brown
-        Me.BtnOutputDirctory_Tomerge.Font = New System.Drawing.Font("Segoe UI", 9!)
-        Me.BtnOutputDirctory_Tomerge.Image = Nothing
-        Me.BtnOutputDirctory_Tomerge.ImageAlignment = TButton.ImageAlignments.Left
-        Me.BtnOutputDirctory_Tomerge.ImageSize = New System.Drawing.Size(0, 0)
-        Me.BtnOutputDirctory_Tomerge.Location = New System.Drawing.Point(268, 437)
-        Me.BtnOutputDirctory_Tomerge.Name = "BtnOutputDirctory_Tomerge"
-        Me.BtnOutputDirctory_Tomerge.Size = New System.Drawing.Size(112, 39)
-        Me.BtnOutputDirctory_Tomerge.TabIndex = 7
-        Me.BtnOutputDirctory_Tomerge.Text = "Output Folder"
-        Me.BtnOutputDirctory_Tomerge.TopColor = System.Drawing.Color.Violet
+        Me.BtnOutputDirectory_Tomerge.BackColor = System.Drawing.Color.Transparent
+        Me.BtnOutputDirectory_Tomerge.BottomColor = System.Drawing.Color.Brown
+        Me.BtnOutputDirectory_Tomerge.Font = New System.Drawing.Font("Segoe UI", 9!)
+        Me.BtnOutputDirectory_Tomerge.Image = Nothing
+        Me.BtnOutputDirectory_Tomerge.ImageAlignment = TButton.ImageAlignments.Left
+        Me.BtnOutputDirectory_Tomerge.ImageSize = New System.Drawing.Size(0, 0)
+        Me.BtnOutputDirectory_Tomerge.Location = New System.Drawing.Point(268, 437)
+        Me.BtnOutputDirectory_Tomerge.Name = "BtnOutputDirectory_Tomerge"
+        Me.BtnOutputDirectory_Tomerge.Size = New System.Drawing.Size(112, 39)
+        Me.BtnOutputDirectory_Tomerge.TabIndex = 7
+        Me.BtnOutputDirectory_Tomerge.Text = "Output Folder"
+        Me.BtnOutputDirectory_Tomerge.TopColor = System.Drawing.Color.Violet
         '
         'BtnClearList
         '

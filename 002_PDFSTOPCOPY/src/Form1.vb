@@ -34,7 +34,7 @@ Partial Public Class Form1
     Friend WithEvents ToolStripMenuItem3 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripMenuItem4 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripMenuItem5 As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents StarMergeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents StartMergeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents CustomPagesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents Fast_merge As Global.PDF_STOP_COPY.TRadioButton
     Friend WithEvents Full_Merge As Global.PDF_STOP_COPY.TRadioButton
@@ -70,7 +70,7 @@ Partial Public Class Form1
 
     Private DirToExtractPicture As String
     Private DirToOutput_ProtectedPdf As String
-    Private DircToOutput_MergedPdf As String
+    Private DirToOutput_MergedPdf As String
     Private OpenPdfDialog As New OpenFileDialog
     Private Dir_To_Extract_Pages As String
     Private Dir_To_Extract_ListProtected_Page As String
@@ -80,7 +80,7 @@ Partial Public Class Form1
     ''' Shared, so one value serves every Form1 instance and outlives any single form. Setting it
     ''' from one form changes it for all of them.
     ''' </summary>
-    Public Shared watermarkDirectoty As String
+    Public Shared watermarkDirectory As String
 
 
     ''' <summary>
@@ -124,7 +124,7 @@ Partial Public Class Form1
     Public DockImage As Boolean
     Public XpointLocation_ As Integer
     Public WatermarkPosition_ As Boolean
-    Public SetWatermarkTo_Megre As Boolean = False
+    Public SetWatermarkTo_Merge As Boolean = False
 
 #Region "Variables for zooming"
 
@@ -294,7 +294,7 @@ Partial Public Class Form1
         Next
     End Sub
 
-    Private Sub BtnOutputDirctory_Tomerge_Click(sender As Object, e As EventArgs) Handles BtnOutputDirctory_Tomerge.Click
+    Private Sub BtnOutputDirectory_Tomerge_Click(sender As Object, e As EventArgs) Handles BtnOutputDirectory_Tomerge.Click
         If FolderDlg.ShowDialog() = DialogResult.OK Then Txt_Output_Directory_To_Merge.Text = FolderDlg.SelectedPath
     End Sub
 
@@ -309,7 +309,7 @@ Partial Public Class Form1
     ''' Merges the checked rows, in the list's order, into one PDF in the output folder, on a
     ''' worker thread, with the SETTINGS merge choices, this tab's passwords and the watermark.
     ''' </summary>
-    Private Sub BtnStarMerge_Click(sender As Object, e As EventArgs) Handles BtnStarMerge.Click, StarMergeToolStripMenuItem.Click
+    Private Sub BtnStartMerge_Click(sender As Object, e As EventArgs) Handles BtnStartMerge.Click, StartMergeToolStripMenuItem.Click
         If MyThread IsNot Nothing AndAlso MyThread.IsAlive Then Return
         Dim rows As List(Of ListViewItem) = ListOffileTo_merge.Items.Cast(Of ListViewItem).Where(Function(r) r.Checked).ToList()
         If rows.Count = 0 Then
@@ -324,7 +324,7 @@ Partial Public Class Form1
         Dim ownerPassword As String = If(Checkbox_UsePass_ToMerge.Checked, TxtOwnerPass_ToMerge.Text, "")
         Dim userPassword As String = If(Checkbox_UsePass_ToMerge.Checked, TxtUserPass_ToMerge.Text, "")
         ProtectPDF.OpenMerge(outputFile, Not Full_Merge.Checked, MergeCompression.Checked, MergePrinting.Checked, MergeSnapshot.Checked, MergeModify.Checked, ownerPassword, userPassword,
-                             If(SetWatermarkTo_Megre, WaterMarkFor_merge, Nothing), DockImage, XpointLocation_, WatermarkPosition_)
+                             If(SetWatermarkTo_Merge, WaterMarkFor_merge, Nothing), DockImage, XpointLocation_, WatermarkPosition_)
         If Checkbox_UsePass_ToMerge.Checked AndAlso Saveusedpasswords.Checked Then STP.SavePass(outputFile, ownerPassword, userPassword)
 
         Dim files As List(Of String) = rows.Select(Function(r) r.SubItems(1).Text).ToList()
@@ -406,7 +406,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub Btnremovewatermark__Click(sender As Object, e As EventArgs) Handles Btnremovewatermark_.Click, RemoveWatermarkToolStripMenuItem.Click
         WaterMarkFor_merge = Nothing
-        SetWatermarkTo_Megre = False
+        SetWatermarkTo_Merge = False
     End Sub
 
     ''' <summary>
@@ -792,10 +792,10 @@ Partial Public Class Form1
     Private Sub Form1_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
         Dim docs As String = IO.Path.Combine(My.Computer.FileSystem.SpecialDirectories.MyDocuments, "PDF STOP COPY")
         Dim temp As String = IO.Path.Combine(IO.Path.GetTempPath(), "PDF STOP COPY")
-        watermarkDirectoty = IO.Path.Combine(Application.StartupPath, "watermark")
+        watermarkDirectory = IO.Path.Combine(Application.StartupPath, "watermark")
         DirToExtractPicture = IO.Path.Combine(docs, "Extracted images")
         DirToOutput_ProtectedPdf = IO.Path.Combine(docs, "Protected")
-        DircToOutput_MergedPdf = IO.Path.Combine(docs, "Merged")
+        DirToOutput_MergedPdf = IO.Path.Combine(docs, "Merged")
         Dir_To_Extract_Pages = IO.Path.Combine(temp, "Pages")
         Dir_To_Extract_ListProtected_Page = IO.Path.Combine(temp, "Protected pages")
         Dir_To_Extract_Merged = IO.Path.Combine(temp, "Merged pages")
@@ -816,14 +816,14 @@ Partial Public Class Form1
             End If
         Next
         If txt_StOutputDirectory.Text <> "" Then DirToOutput_ProtectedPdf = txt_StOutputDirectory.Text
-        If txt_MergeOutputdirectory.Text <> "" Then DircToOutput_MergedPdf = txt_MergeOutputdirectory.Text
+        If txt_MergeOutputdirectory.Text <> "" Then DirToOutput_MergedPdf = txt_MergeOutputdirectory.Text
 
-        For Each folder As String In {watermarkDirectoty, DirToExtractPicture, DirToOutput_ProtectedPdf, DircToOutput_MergedPdf, Dir_To_Extract_Pages, Dir_To_Extract_ListProtected_Page, Dir_To_Extract_Merged}
+        For Each folder As String In {watermarkDirectory, DirToExtractPicture, DirToOutput_ProtectedPdf, DirToOutput_MergedPdf, Dir_To_Extract_Pages, Dir_To_Extract_ListProtected_Page, Dir_To_Extract_Merged}
             IO.Directory.CreateDirectory(folder)
         Next
         txt_StOutputDirectory.Text = DirToOutput_ProtectedPdf
-        txt_MergeOutputdirectory.Text = DircToOutput_MergedPdf
-        Txt_Output_Directory_To_Merge.Text = DircToOutput_MergedPdf
+        txt_MergeOutputdirectory.Text = DirToOutput_MergedPdf
+        Txt_Output_Directory_To_Merge.Text = DirToOutput_MergedPdf
 
         TrayIcon.Icon = Me.Icon
         RegistrationForm.ShowLicenseState(Me)
@@ -838,8 +838,8 @@ Partial Public Class Form1
 
     Private Sub TButton14_Click(ByVal sender As Object, ByVal e As EventArgs) Handles TButton14.Click
         If FolderDlg.ShowDialog() = DialogResult.OK Then
-            DircToOutput_MergedPdf = FolderDlg.SelectedPath
-            txt_MergeOutputdirectory.Text = DircToOutput_MergedPdf
+            DirToOutput_MergedPdf = FolderDlg.SelectedPath
+            txt_MergeOutputdirectory.Text = DirToOutput_MergedPdf
         End If
     End Sub
 

@@ -7,9 +7,9 @@ Public Class WaterMarkFormToMerge
         Dim Files() As FileSystemInfo
         Try
 
-            If Directory.Exists(Form1.watermarkDirectoty) AndAlso Form1.WaterMarkFor_merge Is Nothing Then
+            If Directory.Exists(Form1.watermarkDirectory) AndAlso Form1.WaterMarkFor_merge Is Nothing Then
                 AllowedExtensions = {".BMP", ".JPEG", ".PNG", ".JPG"}
-                diInfo = New IO.DirectoryInfo(Form1.watermarkDirectoty)
+                diInfo = New IO.DirectoryInfo(Form1.watermarkDirectory)
                 ' Only the newest entry by creation time is checked. If it is not an allowed
                 ' image, no path is filled in, even when older images exist.
                 Files = (From n As FileSystemInfo In diInfo.GetFileSystemInfos Order By n.CreationTime Descending).ToArray
@@ -39,8 +39,8 @@ Public Class WaterMarkFormToMerge
     Private Sub BtnSelect_img_Click(sender As System.Object, e As System.EventArgs) Handles BtnSelect_img.Click
         Dim dlg As New OpenFileDialog With {.Filter = "Supported files |*.png;*.jpg;*.bmp"}
         With dlg
-            If Directory.Exists(Form1.watermarkDirectoty) Then
-                .InitialDirectory = Form1.watermarkDirectoty
+            If Directory.Exists(Form1.watermarkDirectory) Then
+                .InitialDirectory = Form1.watermarkDirectory
             End If
 
             If .ShowDialog = Windows.Forms.DialogResult.OK Then
@@ -53,7 +53,7 @@ Public Class WaterMarkFormToMerge
     End Sub
     Private Sub BtnRemove_exit_Click(sender As System.Object, e As System.EventArgs) Handles BtnRemove_exit.Click
         Form1.WaterMarkFor_merge = Nothing
-        Form1.SetWatermarkTo_Megre = False
+        Form1.SetWatermarkTo_Merge = False
         Me.Close()
     End Sub
 
@@ -90,7 +90,7 @@ Public Class WaterMarkFormToMerge
         With Form1
 
             If .SaveWaterMark.CheckBoolean Then
-                Call STP.CopyFile(Me.TxtwatermarkPath.Text, Path.Combine(Form1.watermarkDirectoty, Path.GetFileName(Me.TxtwatermarkPath.Text)), True)
+                Call STP.CopyFile(Me.TxtwatermarkPath.Text, Path.Combine(Form1.watermarkDirectory, Path.GetFileName(Me.TxtwatermarkPath.Text)), True)
             End If
         End With
 
@@ -102,7 +102,7 @@ Public Class WaterMarkFormToMerge
 
         Form1.XpointLocation_ = Me.TComboBoxXx.SelectedIndex
         Form1.WatermarkPosition_ = Me.UnderTextX.CheckBoolean
-        Form1.SetWatermarkTo_Megre = True
+        Form1.SetWatermarkTo_Merge = True
         Me.Close()
     End Sub
 End Class

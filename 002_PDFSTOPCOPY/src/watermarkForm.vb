@@ -119,8 +119,8 @@ Public Class watermarkForm
         Dim opendl As OpenFileDialog
         opendl = New OpenFileDialog() With {.Filter = "Supported files |*.png;*.jpg;*.bmp"}
         With opendl
-            If Directory.Exists(Form1.watermarkDirectoty) Then
-                .InitialDirectory = Form1.watermarkDirectoty
+            If Directory.Exists(Form1.watermarkDirectory) Then
+                .InitialDirectory = Form1.watermarkDirectory
             End If
             If .ShowDialog = DialogResult.OK Then
                 ' Checked before Txtimage is set, so a rejected file never reaches the preview.
@@ -140,11 +140,11 @@ Public Class watermarkForm
     ''' If that entry is not an image, no older one is tried.
     ''' </summary>
     Private Sub watermark_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        If Directory.Exists(Form1.watermarkDirectoty) Then
+        If Directory.Exists(Form1.watermarkDirectory) Then
             If Form1.PicWatermark.Image Is Nothing Then
 
                 Dim validformat() As String = New String() {".BMP", ".JPEG", ".PNG", ".JPG"}
-                Dim dir As DirectoryInfo = New DirectoryInfo(Form1.watermarkDirectoty)
+                Dim dir As DirectoryInfo = New DirectoryInfo(Form1.watermarkDirectory)
                 Dim extensionFiles As FileSystemInfo() = dir.GetFileSystemInfos()
 
                 If extensionFiles.Count > 0 Then
@@ -236,7 +236,7 @@ Public Class watermarkForm
 
                 ' Keeps a copy in the watermark folder, where a later Load may pick it up.
                 If .SaveWaterMark.CheckBoolean Then
-                    STP.CopyFile(Txtimage.Text, IO.Path.Combine(Form1.watermarkDirectoty, IO.Path.GetFileName(Txtimage.Text)), True)
+                    STP.CopyFile(Txtimage.Text, IO.Path.Combine(Form1.watermarkDirectory, IO.Path.GetFileName(Txtimage.Text)), True)
                 End If
             End If
         End With
