@@ -30,7 +30,7 @@ Public Class SettingsTests
 
     <Fact>
     Public Sub Saved_settings_come_back_on_a_new_Form1_with_the_username_kept()
-        Dim folder As String = Path.Combine(Path.GetTempPath(), "wt5 settings out")
+        Dim folder As String = Path.Combine(Path.GetTempPath(), "SettingsTests out")
         File.Delete(Ini)
         Try
             Using form As Form1 = Started()
